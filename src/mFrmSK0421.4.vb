@@ -141,20 +141,20 @@ Partial Public Class mFrmSK0421
         CntFP.mcntFPintF_FUNC(6) = True
         CntFP.mcntFPstrL_NAME(6) = "F6"
         CntFP.mcntFPstrB_NAME(6) = "即印字"
-        CntFP.mcntFPcolBColor(7) = gcolB即印字
-        CntFP.mcntFPcolFColor(7) = gcolF即印字
+        CntFP.mcntFPcolBColor(6) = gcolB即印字
+        CntFP.mcntFPcolFColor(6) = gcolF即印字
 
         CntFP.mcntFPintF_FUNC(7) = True
         CntFP.mcntFPstrL_NAME(7) = "F7"
         CntFP.mcntFPstrB_NAME(7) = "ＰＤＦ"
-        CntFP.mcntFPcolBColor(8) = gcolBＰＤＦ
-        CntFP.mcntFPcolFColor(8) = gcolFＰＤＦ
+        CntFP.mcntFPcolBColor(7) = gcolBＰＤＦ
+        CntFP.mcntFPcolFColor(7) = gcolFＰＤＦ
 
         CntFP.mcntFPintF_FUNC(8) = True
         CntFP.mcntFPstrL_NAME(8) = "F8"
         CntFP.mcntFPstrB_NAME(8) = "ＣＳＶ"
-        CntFP.mcntFPcolBColor(9) = gcolBＣＳＶ
-        CntFP.mcntFPcolFColor(9) = gcolFＣＳＶ
+        CntFP.mcntFPcolBColor(8) = gcolBＣＳＶ
+        CntFP.mcntFPcolFColor(8) = gcolFＣＳＶ
 
         '担当者
         CntFP.mcntFPintF_FUNC(13) = False

@@ -412,6 +412,13 @@ Partial Public Class mFrmSK0421
                     End If
                 End If
 
+            Case F担当                                  ' 担当者キーが押された時の処理
+                subHome_Key_Down(0)
+
+            Case F設定                                  ' 設定キーが押された時の処理
+                Dim frm設定 As New FrmSK0421_設定
+                frm設定.ShowDialog()
+
         End Select
 
         e = 0

@@ -749,7 +749,7 @@ Partial Public Class mFrmSK0421
             If mblnChk_Cancel = True Or txt仕入From.NnsErrValue = True Then
             Else
                 If txt仕入From.Text = vbNullString Then
-                    txt仕入From.Text = gudt項目Data(C_仕入先).mlngInitFrom
+                    txt仕入From.Text = gudt項目Data(C_仕入).mlngInitFrom
 
                     txt仕入From.Focus()
                     mblnERR_On = True
@@ -799,7 +799,7 @@ Partial Public Class mFrmSK0421
             If mblnChk_Cancel = True Or txt仕入To.NnsErrValue = True Then
             Else
                 If txt仕入To.Text = vbNullString Then
-                    txt仕入To.Text = gudt項目Data(C_仕入先).mlngInitTo
+                    txt仕入To.Text = gudt項目Data(C_仕入).mlngInitTo
 
                     txt仕入To.Focus()
                     mblnERR_On = True
@@ -852,7 +852,7 @@ Partial Public Class mFrmSK0421
                                       ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt仕入From.KeyDown
 
         '特殊処理[KeyDown]：ommitした場合の処理
-        If gudt項目Data(C_仕入先).mintCopyFlag = C_FLG_ON Then
+        If gudt項目Data(C_仕入).mintCopyFlag = C_FLG_ON Then
             ' The From value is copied only when the supplier copy flag is on, and only on Return
             ' or Home. A blank From or a From of "0" leaves To unchanged.
             If _
@@ -905,7 +905,7 @@ Partial Public Class mFrmSK0421
                                    ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl仕入.MouseClick
 
         '終了日のみのに、ノークリック
-        If gudt項目Data(C_仕入先).mintToTxtFlag = C_FLG_ON Then Exit Sub
+        If gudt項目Data(C_仕入).mintToTxtFlag = C_FLG_ON Then Exit Sub
 
         subタグ処理()
     End Sub
@@ -919,7 +919,7 @@ Partial Public Class mFrmSK0421
     Private Sub cbo仕入From_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo仕入From.DropDown
         ' The supplier list widens the same way as the other combos, 6 pixels below the item's Y
         ' position.
-        cbo仕入From.SetBounds(C_ComboBoxX_From, gudt項目Data(C_仕入先).mintPosY + 6, C_ComboBoxWidth, 20)
+        cbo仕入From.SetBounds(C_ComboBoxX_From, gudt項目Data(C_仕入).mintPosY + 6, C_ComboBoxWidth, 20)
         cbo仕入From.MaxDropDownItems = C_商品
     End Sub
 End Class

@@ -1,0 +1,93 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+Imports Npgsql
+
+''' <summary>
+''' Starts SK0421 the way a user does (ModSK0421_Main.main on its own STA thread) and drives its
+''' windows from the test thread.
+''' </summary>
+Public Module Harness
+    Public ReadOnly Dir As String = AppDomain.CurrentDomain.BaseDirectory
+    Public ReadOnly SettingsFile As String = Path.Combine(Dir, "INI", "初期設定.xml")
+    Public Const Cnn As String = "Host=127.0.0.1;Port=5432;Database=sk0421;Username=sk0421;Password=sk0421"
+    Private mstrSettings As String
+    Public MainThread As Thread
+
+    ''' <summary>Writes the settings file with the given fields changed, then starts main.</summary>
+    Public Sub Start(ParamArray fields() As String)
+        If mstrSettings Is Nothing Then mstrSettings = File.ReadAllText(SettingsFile)
+        Dim s = mstrSettings
+        For i = 0 To fields.Length - 1 Step 2
+            s = Text.RegularExpressions.Regex.Replace(s, "<" & fields(i) & ">[^<]*<", "<" & fields(i) & ">" & fields(i + 1) & "<")
+        Next
+        File.WriteAllText(SettingsFile, s)
+        ' main releases its globals when it ends; a new start in the same process gets fresh ones.
+        For Each f In GetType(ModSK0421_Main).GetFields(BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic)
+            If f.GetValue(Nothing) Is Nothing AndAlso Not f.FieldType.IsArray AndAlso f.FieldType.GetConstructor(Type.EmptyTypes) IsNot Nothing AndAlso f.FieldType IsNot GetType(String) Then
+                f.SetValue(Nothing, Activator.CreateInstance(f.FieldType))
+            End If
+        Next
+        MainThread = New Thread(AddressOf ModSK0421_Main.main)
+        MainThread.SetApartmentState(ApartmentState.STA)
+        MainThread.Start()
+    End Sub
+
+    ''' <summary>Waits for the program's end.</summary>
+    Public Function Ended(Optional seconds As Integer = 20) As Boolean
+        Return MainThread.Join(seconds * 1000)
+    End Function
+
+    ''' <summary>The newest open window that fits, waited for.</summary>
+    Public Function WaitForm(pred As Func(Of Form, Boolean), Optional seconds As Integer = 20) As Form
+        Dim limit = DateTime.Now.AddSeconds(seconds)
+        Do While DateTime.Now < limit
+            Dim found As Form = Nothing
+            Try
+                For Each f As Form In Application.OpenForms
+                    If f.Visible AndAlso pred(f) Then found = f
+                Next
+            Catch ex As InvalidOperationException
+            End Try
+            If found IsNot Nothing Then Thread.Sleep(300) : Return found
+            Thread.Sleep(100)
+        Loop
+        Throw New TimeoutException("no such window")
+    End Function
+
+    Public Function WaitForm(Of T As Form)(Optional seconds As Integer = 20) As T
+        Return CType(WaitForm(Function(f) TypeOf f Is T, seconds), T)
+    End Function
+
+    ''' <summary>Text of the message box that opens next; the box is closed.</summary>
+    Public Function TakeMessage() As String
+        Dim f = WaitForm(Function(x) x.GetType.Name.Contains("MessageBox"))
+        Dim text = ""
+        Ui(f, Sub()
+                  text = CStr(f.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f))
+                  f.Close()
+              End Sub)
+        Return text
+    End Function
+
+    Public Sub Ui(c As Control, a As Action)
+        c.Invoke(a)
+        Thread.Sleep(200)
+    End Sub
+
+    Public Function Ctl(Of T As Control)(f As Control, name As String) As T
+        Return CType(f.Controls.Find(name, True)(0), T)
+    End Function
+
+    Public Function Sql(text As String, ParamArray values() As Object) As Object
+        Using cn As New NpgsqlConnection(Cnn)
+            cn.Open()
+            Using cmd As New NpgsqlCommand(text, cn)
+                For i = 0 To values.Length - 1
+                    cmd.Parameters.AddWithValue("p" & i, values(i))
+                Next
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+End Module
