@@ -10,7 +10,8 @@ Imports Npgsql
 Public Module Harness
     Public ReadOnly Dir As String = AppDomain.CurrentDomain.BaseDirectory
     Public ReadOnly SettingsFile As String = Path.Combine(Dir, "INI", "初期設定.xml")
-    Public Const Cnn As String = "Host=127.0.0.1;Port=5432;Database=sk0421;Username=sk0421;Password=sk0421"
+    ''' <summary>The database the settings file names.</summary>
+    Public ReadOnly Cnn As String = Text.RegularExpressions.Regex.Match(File.ReadAllText(SettingsFile), "<Xmlオラクル>([^<]*)<").Groups(1).Value
     Private mstrSettings As String
     Public MainThread As Thread
 
