@@ -91,4 +91,25 @@ Public Module Harness
             End Using
         End Using
     End Function
+
+    ''' <summary>Answers the save dialog that opens next (Mono's managed one, found by its controls, not its
+    ''' language): the full path goes into its editable file-name box and its upper button (Save) is pressed.</summary>
+    Public Sub AnswerSaveDialog(path As String)
+        Dim f = WaitForm(AddressOf IsFileDialog)
+        Ui(f, Sub()
+                  f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                  f.Controls.OfType(Of Button).Where(Function(b) b.Visible).OrderBy(Function(b) b.Top).First.PerformClick()
+              End Sub)
+    End Sub
+
+    ''' <summary>Cancels the save dialog that opens next with its lower button (Cancel).</summary>
+    Public Sub CancelSaveDialog()
+        Dim f = WaitForm(AddressOf IsFileDialog)
+        Ui(f, Sub() f.Controls.OfType(Of Button).Where(Function(b) b.Visible).OrderBy(Function(b) b.Top).Last.PerformClick())
+    End Sub
+
+    Private Function IsFileDialog(f As Form) As Boolean
+        Return f.Controls.OfType(Of ComboBox).Any(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown) AndAlso
+               f.Controls.OfType(Of Button).Count(Function(b) b.Visible) = 2
+    End Function
 End Module
