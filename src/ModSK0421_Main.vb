@@ -419,6 +419,9 @@ Module ModSK0421_Main
             ' ShowDialog blocks until the main form closes. Every later step runs only after the
             ' user leaves the program.
             New0421.ShowDialog()
+            ' Under Mono a form left to the finalizer crashes the exit when a message box it owned is still
+            ' listed (after MsgBox, e.g. message 15): it is released here.
+            New0421.Dispose()
             New0421 = Nothing
 
             'Appの無い情報を更新
