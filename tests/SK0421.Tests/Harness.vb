@@ -24,8 +24,9 @@ Public Module Harness
         Next
         File.WriteAllText(SettingsFile, s)
         ' main releases its globals when it ends; a new start in the same process gets fresh ones.
+        ' The master tables are not released but filled again (columns added) by the form's Load.
         For Each f In GetType(ModSK0421_Main).GetFields(BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic)
-            If f.GetValue(Nothing) Is Nothing AndAlso Not f.FieldType.IsArray AndAlso f.FieldType.GetConstructor(Type.EmptyTypes) IsNot Nothing AndAlso f.FieldType IsNot GetType(String) Then
+            If (f.GetValue(Nothing) Is Nothing OrElse f.FieldType Is GetType(DataTable)) AndAlso Not f.FieldType.IsArray AndAlso f.FieldType.GetConstructor(Type.EmptyTypes) IsNot Nothing AndAlso f.FieldType IsNot GetType(String) Then
                 f.SetValue(Nothing, Activator.CreateInstance(f.FieldType))
             End If
         Next
