@@ -94,4 +94,54 @@ Public Class CsvTests
         Assert.True(Ended())
         Assert.Contains("<XmlCSV_WRITE_PATHLast>" & mstrDir & "</XmlCSV_WRITE_PATHLast>", IO.File.ReadAllText(SettingsFile))
     End Sub
+
+    <Fact>
+    Public Sub EachConditionNarrowsAndCostColumnsFollowTheSetting()
+        ' In range on every condition: the first and the last, at the bounds; then one row out of each.
+        Row(1, 2, 20250302, 0, 880101, 4901234567894, 10, 2, 10)
+        Row(2, 4, 20250303, 0, 880199, 4901234567900, 20, 3, 20)
+        Row(3, 2, 20250302, 0, 880102, 4901234567894, 10, 2, 10)  ' TENPO, the 移動先店舗 boxes
+        Row(1, 2, 20250302, 0, 880103, 4901234567894, 10, 1, 10)  ' ATEN, the 店舗 boxes
+        Row(1, 2, 20250302, 0, 880104, 4901234567894, 30, 2, 10)  ' BUMON
+        Row(1, 2, 20250302, 0, 880105, 4901234567917, 10, 2, 10)  ' JAN
+        Row(1, 2, 20250304, 0, 880106, 4901234567894, 10, 2, 10)  ' S_DATE
+        Row(1, 2, 20250302, 0, 880200, 4901234567894, 10, 2, 10)  ' DENP
+        Start("Xml下代表示", "0")
+        Dim f = WaitForm(Of mFrmSK0421)()
+        Fill(f, "移動先店舗From", "1", "移動先店舗To", "2", "日付From", "2025/03/02", "日付To", "2025/03/03",
+             "店舗From", "2", "店舗To", "3", "部門From", "10", "部門To", "20",
+             "商品From", "4901234567894", "商品To", "4901234567900", "伝票番号From", "880101", "伝票番号To", "880199")
+
+        Dim fp = PressF8(f)
+        Dim file = Path.Combine(mstrDir, "out.csv")
+        AnswerSaveDialog(file)
+        WaitStatus(fp, Msg(27))
+        Assert.Equal({
+            "移動モニター(入)(SK0421)",
+            "店舗コード,店舗名称,区分,移動日付,,伝票番号,行,元店舗,元部門,先店舗,先部門,商品コード,商品名称／ｱｲﾃﾑ名称,品番,ｶﾗｰ,ｻｲｽﾞ,季節,数量,売単価,売価合計,",
+            "1,本店,店間移動,20250302,,880101,1,1,10,2,10,4901234567894,ワイシャツ,WS-100,ホワイト,Ｍ,春夏,5.00,2980.00,14900.00,",
+            "2,駅前店,部門振替,20250303,,880199,1,2,20,3,20,4901234567900,ブラウス,WS-100,ホワイト,Ｍ,春夏,5.00,2980.00,14900.00,"
+        }, Lines(file))
+        Ui(f, Sub() fp.cntFkey_Down_Chk(1))
+        Assert.True(Ended())
+    End Sub
+
+    <Fact>
+    Public Sub CancelAndNoMatchWriteNoFile()
+        Row(1, 2, 20250305, 0, 880301, 4901234567894, 10, 2, 10)
+        Start()
+        Dim f = WaitForm(Of mFrmSK0421)()
+        Fill(f, "日付From", "2025/03/05", "日付To", "2025/03/05", "伝票番号From", "880301", "伝票番号To", "880301")
+        Dim fp = PressF8(f)
+        CancelSaveDialog()
+        WaitStatus(fp, Msg(21))
+
+        Fill(f, "伝票番号From", "880302", "伝票番号To", "880302")
+        PressF8(f)
+        Assert.Equal(Msg(15), TakeMessage())
+        Assert.Throws(Of TimeoutException)(Function() WaitForm(Function(x) x IsNot f, 1))
+        Assert.Empty(Directory.GetFiles(mstrDir))
+        Ui(f, Sub() fp.cntFkey_Down_Chk(1))
+        Assert.True(Ended())
+    End Sub
 End Class
