@@ -162,10 +162,11 @@ Namespace clsSYOHN
             MyBase.New("SYOHN", True)
         End Sub
 
-        ''' <summary>商品1件取得(会社・店舗・コード)</summary>
+        ''' <summary>商品1件取得(会社・店舗・コード)。店舗ロックが無ければ他店舗の同じコードも使う</summary>
         Public Function fnc商品_get() As Boolean
-            Dim vals() As Object = fncRead1("SELECT NM FROM SYOHN WHERE KAISYA = @p0 AND TENPO = @p1 AND CD = @p2",
-                                            mudtSYOHN(0).mintKAISYA, mudtSYOHN(0).mintTENPO, mudtSYOHN(0).mlngCD)
+            Dim vals() As Object = fncRead1("SELECT NM FROM SYOHN WHERE KAISYA = @p0 AND CD = @p2 AND (TENPO = @p1 OR @p3 = 0) " &
+                                            "ORDER BY TENPO <> @p1 LIMIT 1",
+                                            mudtSYOHN(0).mintKAISYA, mudtSYOHN(0).mintTENPO, mudtSYOHN(0).mlngCD, mintSyohnTenpoLock)
             If vals Is Nothing Then Return False
             mudtSYOHN(0).mstrNM = CStr(vals(0))
             Return True
