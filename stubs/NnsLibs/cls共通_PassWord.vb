@@ -38,9 +38,21 @@ Namespace cls共通
             AddHandler mbtnCancel.Click, AddressOf subCancel_Click
         End Sub
 
+        ' The form that opened the dialog; see OnVisibleChanged.
+        Private mfrmCaller As Form
+
         ' The same instance is shown again and again: start empty each time.
+        ' On closing, the caller's focused box gets the focus back before ShowDialog returns, as
+        ' Windows does (Mono gives it back later).
         Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
+            If Not Me.Visible AndAlso mfrmCaller IsNot Nothing AndAlso mfrmCaller.ActiveControl IsNot Nothing Then
+                mfrmCaller.ActiveControl.Focus()
+            End If
             If Me.Visible Then
+                ' ShowDialog() here gets no owner: the caller is the newest other open form.
+                For Each frm As Form In Application.OpenForms
+                    If frm IsNot Me AndAlso frm.Visible Then mfrmCaller = frm
+                Next
                 mintPassWord = 0
                 mtxtPass.Text = ""
                 Me.ActiveControl = mtxtPass
