@@ -2052,6 +2052,7 @@ Partial Public Class mFrmSK0421
         'mclMCalenderFrom
         '
         Me.mclMCalenderFrom.Enabled = False
+        Me.mclMCalenderFrom.Font = New System.Drawing.Font("MS UI Gothic", 5.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mclMCalenderFrom.Location = New System.Drawing.Point(575, 156)
         Me.mclMCalenderFrom.Name = "mclMCalenderFrom"
         Me.mclMCalenderFrom.TabStop = False
@@ -2060,6 +2061,7 @@ Partial Public Class mFrmSK0421
         'mclMCalenderTo
         '
         Me.mclMCalenderTo.Enabled = False
+        Me.mclMCalenderTo.Font = New System.Drawing.Font("MS UI Gothic", 5.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mclMCalenderTo.Location = New System.Drawing.Point(808, 156)
         Me.mclMCalenderTo.Name = "mclMCalenderTo"
         Me.mclMCalenderTo.TabStop = False
