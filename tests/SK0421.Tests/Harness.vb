@@ -92,3 +92,27 @@ Public Module Harness
         End Using
     End Function
 End Module
+
+Public Module HarnessKeys
+    ''' <summary>Presses a key on the focused box as the keyboard does (the form's KeyPreview first,
+    ''' then the box); posted, so a dialog it opens can be answered afterwards.</summary>
+    Public Sub Key(f As Form, k As Keys)
+        f.BeginInvoke(Sub()
+                          Dim c As Control = f
+                          Do While TypeOf c Is ContainerControl AndAlso CType(c, ContainerControl).ActiveControl IsNot Nothing
+                              c = CType(c, ContainerControl).ActiveControl
+                          Loop
+                          Dim m = Message.Create(c.Handle, &H100, New IntPtr(CInt(k)), IntPtr.Zero)
+                          GetType(Control).GetMethod("ProcessKeyMessage", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, New Object() {m})
+                      End Sub)
+        Thread.Sleep(300)
+    End Sub
+
+    ''' <summary>Gives main fresh code/name tables: a run leaves them filled, and the next start in
+    ''' this process would fail on them.</summary>
+    Public Sub FreshTables()
+        For Each fld In GetType(ModSK0421_Main).GetFields(BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic)
+            If fld.FieldType Is GetType(DataTable) Then fld.SetValue(Nothing, New DataTable)
+        Next
+    End Sub
+End Module
