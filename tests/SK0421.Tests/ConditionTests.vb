@@ -4,7 +4,6 @@ Imports System.Threading
 ''' <summary>The search conditions: checks and names, lookups, calendar, lists, F3, F13, F17.</summary>
 <Collection("program")>
 Public Class ConditionTests
-    Implements IDisposable
 
     Private f As mFrmSK0421
 
@@ -60,13 +59,8 @@ Public Class ConditionTests
     End Sub
 
     Private Sub Open(Optional staff As String = "1")
-        FreshTables()
         Start("Xml担当者", staff)
         f = WaitForm(Of mFrmSK0421)()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        FreshTables()          ' for the next class's start
     End Sub
 
     Private Sub Quit()

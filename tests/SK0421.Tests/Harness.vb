@@ -113,9 +113,7 @@ Public Module Harness
         Return f.Controls.OfType(Of ComboBox).Any(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown) AndAlso
                f.Controls.OfType(Of Button).Count(Function(b) b.Visible) = 2
     End Function
-End Module
 
-Public Module HarnessKeys
     ''' <summary>Presses a key on the focused box as the keyboard does (the form's KeyPreview first,
     ''' then the box); posted, so a dialog it opens can be answered afterwards.</summary>
     Public Sub Key(f As Form, k As Keys)
@@ -130,11 +128,4 @@ Public Module HarnessKeys
         Thread.Sleep(300)
     End Sub
 
-    ''' <summary>Gives main fresh code/name tables: a run leaves them filled, and the next start in
-    ''' this process would fail on them.</summary>
-    Public Sub FreshTables()
-        For Each fld In GetType(ModSK0421_Main).GetFields(BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic)
-            If fld.FieldType Is GetType(DataTable) Then fld.SetValue(Nothing, New DataTable)
-        Next
-    End Sub
 End Module
