@@ -413,6 +413,8 @@ Partial Public Class mFrmSK0421
                 End If
 
             Case F担当                                  ' 担当者キーが押された時の処理
+                ' The lookup starts from 日付From, where the staff path ends, also after a click on the key
+                txt日付From.Focus()
                 subHome_Key_Down(0)
 
             Case F設定                                  ' 設定キーが押された時の処理
@@ -584,6 +586,8 @@ Partial Public Class mFrmSK0421
                             ' instead of a range field. Focus then ends on the first date field,
                             ' whatever SelectNextControl moved it to before.
                             If intTag = 0 Then
+                                '担当者コードは入力項目に渡さない
+                                mintHomeFlag = 0
                                 '担当者のみF6の担当者欄に設定
                                 CntHP.mcntHP_NAME(8) = Format(.mlngOutCD, "####0")
                                 Call subTANTO_Get(True)

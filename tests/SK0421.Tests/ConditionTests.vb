@@ -222,7 +222,11 @@ Public Class ConditionTests
         Open()
         Dim hp = Ctl(Of cntHaedPanel.cntHeadPanel)(f, "CntHP")
         Ui(f, Sub() Box("部門From").Focus())
-        Key(f, Keys.F13)
+        Dim key13 = Ctl(Of cntFkeyPanel.cntFkeyPanel)(f, "CntFP").Controls.OfType(Of Button)().First(Function(b) CInt(b.Tag) = 13)
+        f.BeginInvoke(Sub()
+                          key13.Focus()                   ' a click on the key, as the mouse does
+                          key13.PerformClick()
+                      End Sub)
         Pick("2")
         Password("1")
         Assert.Equal(Msg(31), TakeMessage())
@@ -231,6 +235,9 @@ Public Class ConditionTests
         Thread.Sleep(300)
         Assert.Equal("00002", hp.mcntHP_NAME(8))
         Assert.Equal(Sql("SELECT NM FROM TANTO WHERE KAISYA = 1 AND CD = 2"), hp.mcntHP_NAME(9))
+        Enter("店舗From", "0")                          ' the staff code lands in no box
+        Assert.Equal("", Lbl("店舗NmFrom"))
+        Assert.Equal("0", Box("部門From").Text)
         Quit()
         Assert.Contains("<Xml担当者>00002</Xml担当者>", IO.File.ReadAllText(SettingsFile))
     End Sub
