@@ -141,7 +141,7 @@ Namespace DataDynamics.ActiveReports.Document
 
         ''' <summary>
         ''' Prints the pages through Printer, after a print dialog when showPrintDialog (Cancel prints
-        ''' nothing). Without showPrintProgressDialog no status dialog is shown. The printing is always
+        ''' nothing). With showPrintProgressDialog a status dialog is shown while printing. The printing is always
         ''' done on the calling thread.
         ''' </summary>
         Public Sub Print(ByVal showPrintDialog As Boolean, ByVal showPrintProgressDialog As Boolean, ByVal usePrintingThread As Boolean)
@@ -152,7 +152,7 @@ Namespace DataDynamics.ActiveReports.Document
                 End Using
             End If
             If showPrintProgressDialog Then
-                mPrinter.PrintController = Nothing
+                mPrinter.PrintController = New PrintControllerWithStatusDialog(New StandardPrintController)
             Else
                 mPrinter.PrintController = New StandardPrintController
             End If
