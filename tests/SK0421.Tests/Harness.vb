@@ -128,4 +128,9 @@ Public Module Harness
         Thread.Sleep(300)
     End Sub
 
+    ''' <summary>Answers the print dialog that opens next (Mono's managed one, found by its copies box) with OK.</summary>
+    Public Sub AnswerPrintDialog()
+        Dim f = WaitForm(Function(x) TypeOf x.AcceptButton Is Button AndAlso x.Controls.OfType(Of GroupBox).Any(Function(g) g.Controls.OfType(Of NumericUpDown).Any))
+        Ui(f, Sub() CType(f.AcceptButton, Button).PerformClick())
+    End Sub
 End Module
