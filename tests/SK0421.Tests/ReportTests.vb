@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Linq
-Imports System.Reflection
 
 ''' <summary>F5, F6 and F7: the report RptSK0421_Out in the preview, on the printer (CUPS's PDF printer, whose
 ''' pages land in ~/PDF) and in a PDF file. The sample transfers of today's date (the screen's default) serve.</summary>
@@ -27,7 +26,7 @@ Public Class ReportTests
 
     ''' <summary>The text of a PDF (pdftotext).</summary>
     Private Function PdfText(file As String) As String
-        Dim psi As New ProcessStartInfo("pdftotext", "-layout """ & file & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        Dim psi As New ProcessStartInfo("pdftotext", "-layout """ & file & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .StandardOutputEncoding = Text.Encoding.UTF8}
         Using p = Process.Start(psi)
             Dim text = p.StandardOutput.ReadToEnd()
             p.WaitForExit()
@@ -79,14 +78,14 @@ Public Class ReportTests
         Assert.DoesNotContain("9003", text)         'kind 1 is not printed
         Assert.Contains("1 / 1", text)
 
-        Ui(p, Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(v, {New KeyEventArgs(Keys.F1)}))
+        Key(p, Keys.F1)
         Assert.False(p.Visible)
 
         Press(f, 5)
         p = WaitForm(Of mFrmRptPrint)()
         v = Ctl(Of DataDynamics.ActiveReports.Viewer.Viewer)(p, "Viewer1")
         Dim since = DateTime.Now
-        p.BeginInvoke(New Action(Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(v, {New KeyEventArgs(Keys.F9)})))
+        Key(p, Keys.F9)
         AnswerPrintDialog()
         Assert.Matches("郊外店 +店間移動", Printed(since))
         Assert.False(p.Visible)
@@ -146,7 +145,7 @@ Public Class ReportTests
             Dim file = Path.Combine(dir, "out.PDF")
 
             Dim fp = Press(f, 7)
-            Dim dlg = WaitForm(Function(x) x IsNot f AndAlso x.Controls.OfType(Of ComboBox).Any)
+            Dim dlg = WaitForm(Function(x) x IsNot f AndAlso x.Controls.OfType(Of ComboBox).Any(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown))
             Assert.Equal("移動モニター(入)_SK0421.PDF", dlg.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text)
             Assert.Equal(CStr(Sql("SELECT MSG FROM MSG WHERE NO = 28")), fp.mcntFPstrMsg)
             AnswerSaveDialog(file)
