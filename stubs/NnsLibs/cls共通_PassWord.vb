@@ -4,8 +4,28 @@
 
 Namespace cls共通
 
-    Public Class mFrmPassWord
+    ''' <summary>The library's modal dialogs: on closing, the caller's focused box gets the focus back
+    ''' before ShowDialog returns, as Windows does (Mono gives it back later).</summary>
+    Public Class frmDialog
         Inherits Form
+
+        Private mfrmCaller As Form
+
+        Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
+            If Me.Visible Then
+                ' ShowDialog() here gets no owner: the caller is the newest other open form.
+                For Each frm As Form In Application.OpenForms
+                    If frm IsNot Me AndAlso frm.Visible Then mfrmCaller = frm
+                Next
+            ElseIf mfrmCaller IsNot Nothing AndAlso mfrmCaller.ActiveControl IsNot Nothing Then
+                mfrmCaller.ActiveControl.Focus()
+            End If
+            MyBase.OnVisibleChanged(e)
+        End Sub
+    End Class
+
+    Public Class mFrmPassWord
+        Inherits frmDialog
 
         Public mintPassWord As Integer
 
@@ -38,21 +58,9 @@ Namespace cls共通
             AddHandler mbtnCancel.Click, AddressOf subCancel_Click
         End Sub
 
-        ' The form that opened the dialog; see OnVisibleChanged.
-        Private mfrmCaller As Form
-
         ' The same instance is shown again and again: start empty each time.
-        ' On closing, the caller's focused box gets the focus back before ShowDialog returns, as
-        ' Windows does (Mono gives it back later).
         Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
-            If Not Me.Visible AndAlso mfrmCaller IsNot Nothing AndAlso mfrmCaller.ActiveControl IsNot Nothing Then
-                mfrmCaller.ActiveControl.Focus()
-            End If
             If Me.Visible Then
-                ' ShowDialog() here gets no owner: the caller is the newest other open form.
-                For Each frm As Form In Application.OpenForms
-                    If frm IsNot Me AndAlso frm.Visible Then mfrmCaller = frm
-                Next
                 mintPassWord = 0
                 mtxtPass.Text = ""
                 Me.ActiveControl = mtxtPass

@@ -6,7 +6,7 @@ Imports Npgsql
 Namespace frmMASTER_GET
 
     Public Class mfrmMASTER_GET
-        Inherits Form
+        Inherits cls共通.frmDialog
 
         Public mcnnMate As NpgsqlConnection
         Public mobjCmn As New clsCommDB.mclsCommDB
@@ -65,21 +65,9 @@ Namespace frmMASTER_GET
             AddHandler mlvwList.DoubleClick, AddressOf subOK_Click
         End Sub
 
-        ' The form that opened the dialog; see OnVisibleChanged.
-        Private mfrmCaller As Form
-
         ' The same instance is shown again and again: reset the outputs and reload each time.
-        ' On closing, the caller's focused box gets the focus back before ShowDialog returns, as
-        ' Windows does (Mono gives it back later), so the caller's SelectNextControl leaves that box.
         Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
-            If Not Me.Visible AndAlso mfrmCaller IsNot Nothing AndAlso mfrmCaller.ActiveControl IsNot Nothing Then
-                mfrmCaller.ActiveControl.Focus()
-            End If
             If Me.Visible Then
-                ' ShowDialog() here gets no owner: the caller is the newest other open form.
-                For Each frm As Form In Application.OpenForms
-                    If frm IsNot Me AndAlso frm.Visible Then mfrmCaller = frm
-                Next
                 mblnOutFlag = False
                 mlngOutCD = 0
                 mstrOutNM = ""
