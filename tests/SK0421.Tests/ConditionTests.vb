@@ -15,10 +15,6 @@ Public Class ConditionTests
         Return Ctl(Of Label)(f, "lbl" & name).Text
     End Function
 
-    Private Function Msg(no As Integer) As String
-        Return CStr(Sql("SELECT MSG FROM MSG WHERE NO = @p0", no))
-    End Function
-
     Private ReadOnly Property Status As String
         Get
             Return Ctl(Of cntFkeyPanel.cntFkeyPanel)(f, "CntFP").mcntFPstrMsg
@@ -63,11 +59,6 @@ Public Class ConditionTests
         f = WaitForm(Of mFrmSK0421)()
     End Sub
 
-    Private Sub Quit()
-        Ui(f, Sub() Ctl(Of cntFkeyPanel.cntFkeyPanel)(f, "CntFP").cntFkey_Down_Chk(1))
-        Assert.True(Ended())
-    End Sub
-
     <Fact>
     Public Sub LeavingCodeBoxesShowsNamesDefaultsAndRangeErrors()
         Open()
@@ -98,7 +89,7 @@ Public Class ConditionTests
             Key(f, k)
             Assert.Equal(Msg(17), Status)
         Next
-        Quit()
+        Quit(f)
     End Sub
 
     <Fact>
@@ -130,7 +121,7 @@ Public Class ConditionTests
         Raise(Ctl(Of Label)(f, "lbl店舗"), "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
         Thread.Sleep(300)
         Assert.False(Application.OpenForms.OfType(Of frmMASTER_GET.mfrmMASTER_GET)().Any(Function(x) x.Visible))
-        Quit()
+        Quit(f)
     End Sub
 
     <Fact>
@@ -144,7 +135,7 @@ Public Class ConditionTests
         Raise(cal, "OnDateSelected", New DateRangeEventArgs(New Date(2026, 11, 3), New Date(2026, 11, 3)))
         Assert.Equal("2026/11/03", Box("日付From").Text)
         Assert.False(cal.Visible)
-        Quit()
+        Quit(f)
     End Sub
 
     <Fact>
@@ -161,7 +152,7 @@ Public Class ConditionTests
             Assert.Equal(If(row.StartsWith("部門"), "20", "2"), Box(row).Text)
             Assert.Equal(If(row.StartsWith("部門"), "婦人", "駅前店"), Lbl(row.Replace("From", "NmFrom").Replace("To", "NmTo")))
         Next
-        Quit()
+        Quit(f)
     End Sub
 
     <Fact>
@@ -179,7 +170,7 @@ Public Class ConditionTests
               End Sub)
         Key(f, Keys.Enter)
         Assert.Equal("2026/12/01", Box("日付To").Text)
-        Quit()
+        Quit(f)
     End Sub
 
     <Fact>
@@ -198,7 +189,7 @@ Public Class ConditionTests
         Assert.Same(Box("移動先店舗From"), f.ActiveControl)
         Key(f, Keys.PageDown)
         Assert.Same(Box("伝票番号To"), f.ActiveControl)
-        Quit()
+        Quit(f)
     End Sub
 
     <Fact>
@@ -214,7 +205,7 @@ Public Class ConditionTests
                      {Box("店舗From").Text, Box("移動先店舗From").Text, Box("部門To").Text, Box("日付From").Text,
                       Box("日付To").Text, Box("伝票番号From").Text, Lbl("店舗NmFrom"), Lbl("部門NmTo")})
         Assert.Same(Box("日付From"), f.ActiveControl)
-        Quit()
+        Quit(f)
     End Sub
 
     <Fact>
@@ -238,7 +229,7 @@ Public Class ConditionTests
         Enter("店舗From", "0")                          ' the staff code lands in no box
         Assert.Equal("", Lbl("店舗NmFrom"))
         Assert.Equal("0", Box("部門From").Text)
-        Quit()
+        Quit(f)
         Assert.Contains("<Xml担当者>00002</Xml担当者>", IO.File.ReadAllText(SettingsFile))
     End Sub
 
@@ -258,6 +249,6 @@ Public Class ConditionTests
         Ui(s, Sub() Ctl(Of cntFkeyPanel86.cntFkeyPanel86)(s, "CntFP").cntFkey_Down_Chk(1))
         Thread.Sleep(300)
         Assert.False(Application.OpenForms.OfType(Of FrmSK0421_設定)().Any())
-        Quit()
+        Quit(f)
     End Sub
 End Class

@@ -38,26 +38,6 @@ Public Class CsvTests
         Ui(f, Sub() Ctl(Of TextBox)(f, "txt日付From").Focus())
     End Sub
 
-    Private Function Msg(no As Integer) As String
-        Return CStr(Sql("SELECT MSG FROM MSG WHERE NO = @p0", no))
-    End Function
-
-    ''' <summary>Presses F8 without waiting for it (it opens modal windows).</summary>
-    Private Function PressF8(f As Form) As cntFkeyPanel.cntFkeyPanel
-        Dim fp = Ctl(Of cntFkeyPanel.cntFkeyPanel)(f, "CntFP")
-        f.BeginInvoke(New Action(Sub() fp.cntFkey_Down_Chk(8)))
-        Return fp
-    End Function
-
-    ''' <summary>Waits for the status line to show the text.</summary>
-    Private Sub WaitStatus(fp As cntFkeyPanel.cntFkeyPanel, text As String)
-        Dim limit = DateTime.Now.AddSeconds(10)
-        Do While fp.mcntFPstrMsg <> text AndAlso DateTime.Now < limit
-            Threading.Thread.Sleep(100)
-        Loop
-        Assert.Equal(text, fp.mcntFPstrMsg)
-    End Sub
-
     Private Function Lines(file As String) As String()
         Dim text = Encoding.GetEncoding("shift_jis").GetString(IO.File.ReadAllBytes(file))
         Assert.EndsWith(vbCrLf, text)
@@ -74,7 +54,7 @@ Public Class CsvTests
         Dim f = WaitForm(Of mFrmSK0421)()
         Fill(f, "日付From", "2025/03/01", "日付To", "2025/03/01", "伝票番号From", "880001", "伝票番号To", "880009")
 
-        Dim fp = PressF8(f)
+        Dim fp = Press(f, 8)
         Dim file = Path.Combine(mstrDir, "out.csv")
         WaitForm(Function(x) x IsNot f AndAlso x.Controls.OfType(Of ComboBox).Any)
         Assert.Equal(Msg(26), fp.mcntFPstrMsg)
@@ -112,7 +92,7 @@ Public Class CsvTests
              "店舗From", "2", "店舗To", "3", "部門From", "10", "部門To", "20",
              "商品From", "4901234567894", "商品To", "4901234567900", "伝票番号From", "880101", "伝票番号To", "880199")
 
-        Dim fp = PressF8(f)
+        Dim fp = Press(f, 8)
         Dim file = Path.Combine(mstrDir, "out.csv")
         AnswerSaveDialog(file)
         WaitStatus(fp, Msg(27))
@@ -132,12 +112,12 @@ Public Class CsvTests
         Start()
         Dim f = WaitForm(Of mFrmSK0421)()
         Fill(f, "日付From", "2025/03/05", "日付To", "2025/03/05", "伝票番号From", "880301", "伝票番号To", "880301")
-        Dim fp = PressF8(f)
+        Dim fp = Press(f, 8)
         CancelSaveDialog()
         WaitStatus(fp, Msg(21))
 
         Fill(f, "伝票番号From", "880302", "伝票番号To", "880302")
-        PressF8(f)
+        Press(f, 8)
         Assert.Equal(Msg(15), TakeMessage())
         Assert.Throws(Of TimeoutException)(Function() WaitForm(Function(x) x IsNot f, 1))
         Assert.Empty(Directory.GetFiles(mstrDir))

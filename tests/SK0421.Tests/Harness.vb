@@ -133,4 +133,30 @@ Public Module Harness
         Dim f = WaitForm(Function(x) TypeOf x.AcceptButton Is Button AndAlso x.Controls.OfType(Of GroupBox).Any(Function(g) g.Controls.OfType(Of NumericUpDown).Any))
         Ui(f, Sub() CType(f.AcceptButton, Button).PerformClick())
     End Sub
+
+    Public Function Msg(no As Integer) As String
+        Return CStr(Sql("SELECT MSG FROM MSG WHERE NO = @p0", no))
+    End Function
+
+    ''' <summary>Presses an F key without waiting for it (it may open modal windows).</summary>
+    Public Function Press(f As Form, key As Integer) As cntFkeyPanel.cntFkeyPanel
+        Dim fp = Ctl(Of cntFkeyPanel.cntFkeyPanel)(f, "CntFP")
+        f.BeginInvoke(New Action(Sub() fp.cntFkey_Down_Chk(key)))
+        Return fp
+    End Function
+
+    ''' <summary>Waits for the status line to show the text.</summary>
+    Public Sub WaitStatus(fp As cntFkeyPanel.cntFkeyPanel, text As String)
+        Dim limit = DateTime.Now.AddSeconds(20)
+        Do While fp.mcntFPstrMsg <> text AndAlso DateTime.Now < limit
+            Thread.Sleep(100)
+        Loop
+        Assert.Equal(text, fp.mcntFPstrMsg)
+    End Sub
+
+    ''' <summary>F1, and the program's end.</summary>
+    Public Sub Quit(f As Form)
+        Ui(f, Sub() Ctl(Of cntFkeyPanel.cntFkeyPanel)(f, "CntFP").cntFkey_Down_Chk(1))
+        Assert.True(Ended())
+    End Sub
 End Module

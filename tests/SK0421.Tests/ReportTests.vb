@@ -8,22 +8,6 @@ Public Class ReportTests
 
     Private ReadOnly mstrPrinted As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
 
-    ''' <summary>Presses an F key without waiting for it (it opens modal windows).</summary>
-    Private Function Press(f As Form, key As Integer) As cntFkeyPanel.cntFkeyPanel
-        Dim fp = Ctl(Of cntFkeyPanel.cntFkeyPanel)(f, "CntFP")
-        f.BeginInvoke(New Action(Sub() fp.cntFkey_Down_Chk(key)))
-        Return fp
-    End Function
-
-    Private Sub WaitStatus(fp As cntFkeyPanel.cntFkeyPanel, no As Integer)
-        Dim text = CStr(Sql("SELECT MSG FROM MSG WHERE NO = @p0", no))
-        Dim limit = DateTime.Now.AddSeconds(20)
-        Do While fp.mcntFPstrMsg <> text AndAlso DateTime.Now < limit
-            Threading.Thread.Sleep(100)
-        Loop
-        Assert.Equal(text, fp.mcntFPstrMsg)
-    End Sub
-
     ''' <summary>The text of a PDF (pdftotext).</summary>
     Private Function PdfText(file As String) As String
         Dim psi As New ProcessStartInfo("pdftotext", "-layout """ & file & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .StandardOutputEncoding = Text.Encoding.UTF8}
@@ -52,11 +36,6 @@ Public Class ReportTests
     Private Function PageText(v As DataDynamics.ActiveReports.Viewer.Viewer) As String
         Return String.Join(" ", v.Document.Pages(0).Items.Where(Function(i) i.Text IsNot Nothing).Select(Function(i) i.Text))
     End Function
-
-    Private Sub EndProgram(f As Form)
-        Ui(f, Sub() Ctl(Of cntFkeyPanel.cntFkeyPanel)(f, "CntFP").cntFkey_Down_Chk(1))
-        Assert.True(Ended())
-    End Sub
 
     <Fact>
     Public Sub F5PreviewsTheReportF1ClosesF9Prints()
@@ -89,7 +68,7 @@ Public Class ReportTests
         AnswerPrintDialog()
         Assert.Matches("郊外店 +店間移動", Printed(since))
         Assert.False(p.Visible)
-        EndProgram(f)
+        Quit(f)
     End Sub
 
     <Fact>
@@ -106,7 +85,7 @@ Public Class ReportTests
         Assert.Equal(CStr(Sql("SELECT MSG FROM MSG WHERE NO = 15")), TakeMessage())
         Threading.Thread.Sleep(500)
         Assert.False(Application.OpenForms.OfType(Of mFrmRptPrint).Any(Function(x) x.Visible))
-        EndProgram(f)
+        Quit(f)
     End Sub
 
     <Fact>
@@ -115,12 +94,12 @@ Public Class ReportTests
         Dim f = WaitForm(Of mFrmSK0421)()
         Dim since = DateTime.Now
         Dim fp = Press(f, 6)
-        WaitStatus(fp, 25)
+        WaitStatus(fp, Msg(25))
         Dim text = Printed(since)
         Assert.Matches("駅前店 +部門振替", text)
         Assert.Matches("郊外店 +店間移動", text)
         Assert.False(Application.OpenForms.OfType(Of mFrmRptPrint).Any(Function(x) x.Visible))
-        EndProgram(f)
+        Quit(f)
     End Sub
 
     <Fact>
@@ -130,9 +109,9 @@ Public Class ReportTests
         Dim since = DateTime.Now
         Dim fp = Press(f, 6)
         AnswerPrintDialog()
-        WaitStatus(fp, 25)
+        WaitStatus(fp, Msg(25))
         Assert.Matches("郊外店 +店間移動", Printed(since))
-        EndProgram(f)
+        Quit(f)
     End Sub
 
     <Fact>
@@ -149,7 +128,7 @@ Public Class ReportTests
             Assert.Equal("移動モニター(入)_SK0421.PDF", dlg.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text)
             Assert.Equal(CStr(Sql("SELECT MSG FROM MSG WHERE NO = 28")), fp.mcntFPstrMsg)
             AnswerSaveDialog(file)
-            WaitStatus(fp, 29)
+            WaitStatus(fp, Msg(29))
             Dim limit = DateTime.Now.AddSeconds(10)
             Do While Not IO.File.Exists(file) AndAlso DateTime.Now < limit
                 Threading.Thread.Sleep(100)
@@ -164,12 +143,12 @@ Public Class ReportTests
 
             Press(f, 7)
             CancelSaveDialog()
-            WaitStatus(fp, 21)
+            WaitStatus(fp, Msg(21))
             Press(f, 7)
             AnswerSaveDialog(Path.Combine(dir, "out.txt"))
-            WaitStatus(fp, 23)
+            WaitStatus(fp, Msg(23))
             Assert.Empty(Directory.GetFiles(dir))
-            EndProgram(f)
+            Quit(f)
         Finally
             Directory.Delete(dir, True)
         End Try

@@ -18,9 +18,7 @@ Public Class StartTests
         Next
         Assert.False(Ctl(Of Label)(f, "lbl時間").Visible)
 
-        Dim fp = Ctl(Of cntFkeyPanel.cntFkeyPanel)(f, "CntFP")
-        Ui(f, Sub() fp.cntFkey_Down_Chk(1))
-        Assert.True(Ended())
+        Quit(f)
         Assert.Contains("<Xml担当者>00002</Xml担当者>", File.ReadAllText(SettingsFile))
     End Sub
 
