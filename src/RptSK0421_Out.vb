@@ -1,6 +1,3 @@
-Imports System.Collections.Generic
-Imports DataDynamics.ActiveReports
-
 ''' <summary>
 ''' 移動モニター(入) 帳票
 ''' ページヘッダー：タイトル、印刷日時、担当者、文書管理連番、抽出条件、項目名（ＣＳＶと同じ）
@@ -8,7 +5,7 @@ Imports DataDynamics.ActiveReports
 ''' </summary>
 ''' <remarks>ページ番号 "n / N" は ActiveReport が各ページに付ける。</remarks>
 Public Class RptSK0421_Out
-    Inherits ActiveReport
+    Inherits DataDynamics.ActiveReports.ActiveReport
 
     Private Const mintFontSize As Integer = 7          '明細・項目名の文字サイズ(pt)
     Private Const msngUnit As Single = 7.0F / 2.0F / 72.0F * 100.0F   '半角１文字の幅(1/100inch)
@@ -153,7 +150,7 @@ Public Class RptSK0421_Out
         Dim intK As Integer
         Dim intCnt As Integer
         Dim strNm As String
-        Dim rptLine As ReportLine = Nothing
+        Dim rptLine As DataDynamics.ActiveReports.ReportLine = Nothing
 
         AddPageHeader(12).Add(Margin, gHeaderTitle)
 
@@ -183,7 +180,7 @@ Public Class RptSK0421_Out
     '----------------------------------------------------------------------
     '　機能：項目の並びに値を置く（幅で切り詰め、右寄せ項目は右端に）
     '----------------------------------------------------------------------
-    Private Sub subColumns_Add(ByVal rptLine As ReportLine, ByVal lstValue As List(Of String))
+    Private Sub subColumns_Add(ByVal rptLine As DataDynamics.ActiveReports.ReportLine, ByVal lstValue As List(Of String))
 
         Dim i As Integer
         Dim sngX As Single = Margin

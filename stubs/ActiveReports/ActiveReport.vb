@@ -1,8 +1,6 @@
 ' Stand-in for the DataDynamics ActiveReports report engine: the base class of a report. A report
 ' adds its page-header lines and detail lines in ReportStart; Run lays them out into the document's
 ' pages (landscape A4), repeating the page header on every page and numbering the pages "n / N".
-Imports System.Collections.Generic
-Imports ARDoc = DataDynamics.ActiveReports.Document
 
 Namespace DataDynamics.ActiveReports
 

@@ -1,7 +1,5 @@
 ' Stand-in for the DataDynamics ActiveReports report engine: the laid-out document (its pages, the
 ' printer and printing), written from how mFrmRptPrint calls rpt.Document / Viewer1.Document.
-Imports System.Collections.Generic
-Imports System.Drawing.Printing
 
 Namespace DataDynamics.ActiveReports.Document
 

@@ -1,10 +1,6 @@
 ' Stand-in for the DataDynamics ActiveReports report engine: the PDF export, written from how
 ' mFrmRptPrint uses PdfExport1. It writes the document's pages with PDFsharp, the Japanese text in
 ' IPA Gothic (Debian fonts-ipafont-gothic) embedded as a subset.
-Imports PdfSharp.Drawing
-Imports PdfSharp.Fonts
-Imports PdfSharp.Pdf
-Imports ARDoc = DataDynamics.ActiveReports.Document
 
 Namespace DataDynamics.ActiveReports.Export.Pdf
 

@@ -1,6 +1,5 @@
 ' Stand-in for the DataDynamics ActiveReports report engine: the viewer's toolbar, its tools
 ' (buttons) and the ToolClick arguments, written from how mFrmRptPrint edits Viewer1.Toolbar.
-Imports System.Collections.Generic
 
 Namespace DataDynamics.ActiveReports.Toolbar
 

@@ -1,8 +1,6 @@
 ' Stand-in for the DataDynamics ActiveReports report engine: the preview control (Viewer), written
 ' from how mFrmRptPrint and its designer use Viewer1. It shows the document's current page scaled by
 ' ReportViewer.Zoom under a toolbar with page turning and zoom; its children pass their KeyDown on.
-Imports ARDoc = DataDynamics.ActiveReports.Document
-Imports ARBar = DataDynamics.ActiveReports.Toolbar
 
 Namespace DataDynamics.ActiveReports.Viewer
 

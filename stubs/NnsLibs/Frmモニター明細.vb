@@ -1,7 +1,6 @@
 ' Stand-in for the maker's search dialog Frmモニター明細 (モニター明細検索): a small modal window that
 ' reads the rows of the processed table for the given conditions into a DataTable and closes itself.
 ' Only the transfer table (38 = IDO_T) is handled. Written from mFrmSK0421.5.vb (fcGet_Exec) and 13.vb.
-Imports Npgsql
 
 Namespace Frmモニター明細
 

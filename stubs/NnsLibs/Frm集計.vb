@@ -1,7 +1,6 @@
 ' Stand-in for the maker's totalling dialogs Frm集計合計, Frm集計明細 and Frm特別集計. SK0421 only hands
 ' them the connection and declares arrays of their parameter structures (ModSK0421_Main.vb, 13.vb);
 ' none of them is ever shown, so they hold nothing else.
-Imports Npgsql
 
 Namespace Frm集計合計
     Public Class mFrm集計合計

@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports System.Threading
-
 ''' <summary>The search conditions: checks and names, lookups, calendar, lists, F3, F13, F17.</summary>
 <Collection("program")>
 Public Class ConditionTests

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Text
-
 ''' <summary>F8: the search behind the output keys and the CSV file. Each test puts its own company-1
 ''' transfers in a slip range of its own and deletes them afterwards.</summary>
 <Collection("program")>

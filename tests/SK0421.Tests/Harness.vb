@@ -1,8 +1,3 @@
-Imports System.IO
-Imports System.Reflection
-Imports System.Threading
-Imports Npgsql
-
 ''' <summary>
 ''' Starts SK0421 the way a user does (ModSK0421_Main.main on its own STA thread) and drives its
 ''' windows from the test thread.

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Linq
-
 ''' <summary>F5, F6 and F7: the report RptSK0421_Out in the preview, on the printer (CUPS's PDF printer, whose
 ''' pages land in ~/PDF) and in a PDF file. The sample transfers of today's date (the screen's default) serve.</summary>
 <Collection("program")>

@@ -1,5 +1,3 @@
-Imports System.IO
-
 <Collection("program")>
 Public Class StartTests
 
