@@ -229,9 +229,9 @@ Partial Public Class mFrmSK0421
 		txt時間To.Text = Format(CInt(Mid(gintSTART_Time, 1, 4)), "00:00")
 		txt店舗To.Text = CStr(gudt項目Data(3).mlngInitTo)
 		If gintIni処理店舗 = 99999 Then
-			txt移動先店舗From.Text = CStr(gudt項目Data(3).mlngInitFrom)
+			txt移動先店舗To.Text = CStr(gudt項目Data(3).mlngInitTo)
 		Else
-			txt移動先店舗From.Text = CStr(gintIni処理店舗)
+			txt移動先店舗To.Text = CStr(gintIni処理店舗)
 		End If
 		txt大分類To.Text = CStr(gudt項目Data(4).mlngInitTo)
 		txt分類To.Text = CStr(gudt項目Data(5).mlngInitTo)

@@ -194,12 +194,13 @@ Public Class ConditionTests
         Open()
         Enter("店舗From", "2")
         Enter("部門To", "30")
+        Enter("移動先店舗To", "3")
         Enter("日付From", "2026/01/05")
         Enter("伝票番号From", "1001", "商品From")
         Key(f, Keys.F3)
         Dim today = Format(CInt(Date.Today.ToString("yyyyMMdd")), "0000/00/00")
-        Assert.Equal({"0", "0", "9999", today, today, "0", "", ""},
-                     {Box("店舗From").Text, Box("移動先店舗From").Text, Box("部門To").Text, Box("日付From").Text,
+        Assert.Equal({"0", "0", "99999", "9999", today, today, "0", "", ""},
+                     {Box("店舗From").Text, Box("移動先店舗From").Text, Box("移動先店舗To").Text, Box("部門To").Text, Box("日付From").Text,
                       Box("日付To").Text, Box("伝票番号From").Text, Lbl("店舗NmFrom"), Lbl("部門NmTo")})
         Assert.Same(Box("日付From"), f.ActiveControl)
         Quit(f)
