@@ -4,16 +4,9 @@
 
 Namespace DataDynamics.ActiveReports.Export.Pdf
 
-    ''' <summary>Permission bits of the PDF (values as documented for the engine).</summary>
+    ''' <summary>Permission bits of the PDF; the program sets them as a number (1852, everything allowed).</summary>
     <Flags()> Public Enum PdfPermissions
         None = 0
-        AllowPrint = 4
-        AllowModifyContents = 8
-        AllowCopy = 16
-        AllowModifyAnnotations = 32
-        AllowFillIn = 256
-        AllowAccessibleReaders = 512
-        AllowAssembly = 1024
     End Enum
 
     ''' <summary>Permissions are kept only: the PDF is written unencrypted, i.e. everything allowed.</summary>

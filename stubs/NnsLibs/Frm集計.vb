@@ -29,28 +29,9 @@ Namespace Frm集計合計
 End Namespace
 
 Namespace Frm集計明細
+    ' The same parameter structures and connection as the 合計 form.
     Public Class mFrm集計明細
-        Inherits Form
-
-        Public Structure 基本項目
-            Public blnWhereFlag As Boolean
-            Public lngFrom As Long
-            Public lngTo As Long
-        End Structure
-
-        Public Structure 明細項目
-            Public blnGetFlag As Boolean
-        End Structure
-
-        Public Structure 取得項目
-            Public blnGetFlag As Boolean
-        End Structure
-
-        Public Structure ソート項目
-            Public intOrderBy As Integer
-        End Structure
-
-        Public gcnnMate As NpgsqlConnection
+        Inherits Frm集計合計.mFrm集計合計
     End Class
 End Namespace
 
