@@ -1,6 +1,6 @@
 ' Stand-in for the maker's input box control NnsTextBox: a TextBox that checks its own text when
 ' it loses focus (byte length, allowed characters, maximum value) and flags the result in
-' NnsErrValue before the form's LostFocus handlers run.
+' NnsErrValue before the form's LostFocus handlers run. Return moves on to the next box.
 ' Written from how SK0421 calls it (mFrmSK0421.4.vb, .6.vb, .9.vb-.17.vb).
 
 Namespace NnsTextBox
@@ -36,6 +36,15 @@ Namespace NnsTextBox
                 NnsErrValue = blnErr
             End If
             MyBase.OnLostFocus(e)
+        End Sub
+
+        ' Return moves on to the next tab stop as Tab does, after the form's KeyDown handlers have run
+        Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+            MyBase.OnKeyDown(e)
+            If e.KeyCode = Keys.Return AndAlso Not e.Handled AndAlso Me.FindForm() IsNot Nothing Then
+                e.SuppressKeyPress = True
+                Me.FindForm().SelectNextControl(Me, True, True, True, True)
+            End If
         End Sub
 
         Private Function fncCheck() As Boolean

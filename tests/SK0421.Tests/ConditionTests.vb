@@ -90,6 +90,31 @@ Public Class ConditionTests
     End Sub
 
     <Fact>
+    Public Sub ReturnCopiesFromToAndMovesOnToTheNextBox()
+        Open()
+        Key(f, Keys.Up)                                 ' from 日付From back to 移動先店舗From
+        Key(f, Keys.Up)
+        TypeText(f, "2")
+        Key(f, Keys.Return)
+        Assert.Equal("2", Box("移動先店舗To").Text)
+        Assert.Same(Box("移動先店舗To"), f.ActiveControl)
+        Assert.Equal("駅前店", Lbl("移動先店舗NmFrom"))
+        TypeText(f, "3")
+        Key(f, Keys.Return)
+        Assert.Same(Box("日付From"), f.ActiveControl)
+        Assert.Equal("郊外店", Lbl("移動先店舗NmTo"))
+
+        ' A To smaller than its From: message 16, and Return keeps the focus there.
+        Key(f, Keys.Up)
+        TypeText(f, vbBack & "1")
+        Assert.Equal("1", Box("移動先店舗To").Text)
+        Key(f, Keys.Return)
+        Assert.Equal(Msg(16), Status)
+        Assert.Same(Box("移動先店舗To"), f.ActiveControl)
+        Quit(f)
+    End Sub
+
+    <Fact>
     Public Sub HomeAndDoubleClickOpenTheLookupAndThePickLands()
         Open()
         Ui(f, Sub() Box("部門From").Focus())

@@ -113,15 +113,32 @@ Public Module Harness
     ''' then the box); posted, so a dialog it opens can be answered afterwards.</summary>
     Public Sub Key(f As Form, k As Keys)
         f.BeginInvoke(Sub()
-                          Dim c As Control = f
-                          Do While TypeOf c Is ContainerControl AndAlso CType(c, ContainerControl).ActiveControl IsNot Nothing
-                              c = CType(c, ContainerControl).ActiveControl
-                          Loop
+                          Dim c = Focused(f)
                           Dim m = Message.Create(c.Handle, &H100, New IntPtr(CInt(k)), IntPtr.Zero)
                           GetType(Control).GetMethod("ProcessKeyMessage", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, New Object() {m})
                       End Sub)
         Thread.Sleep(300)
     End Sub
+
+    ''' <summary>Types the text into the focused box as the keyboard does (its character messages).</summary>
+    Public Sub TypeText(f As Form, text As String)
+        Ui(f, Sub()
+                  Dim c = Focused(f)
+                  Dim wndProc = GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic)
+                  For Each ch In text                   ' each key down, then its character
+                      wndProc.Invoke(c, New Object() {Message.Create(c.Handle, &H100, New IntPtr(AscW(Char.ToUpper(ch))), IntPtr.Zero)})
+                      wndProc.Invoke(c, New Object() {Message.Create(c.Handle, &H102, New IntPtr(AscW(ch)), IntPtr.Zero)})
+                  Next
+              End Sub)
+    End Sub
+
+    Private Function Focused(f As Form) As Control
+        Dim c As Control = f
+        Do While TypeOf c Is ContainerControl AndAlso CType(c, ContainerControl).ActiveControl IsNot Nothing
+            c = CType(c, ContainerControl).ActiveControl
+        Loop
+        Return c
+    End Function
 
     ''' <summary>Answers the print dialog that opens next (Mono's managed one, found by its copies box) with OK.</summary>
     Public Sub AnswerPrintDialog()
