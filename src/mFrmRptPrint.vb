@@ -130,6 +130,10 @@ Public Class mFrmRptPrint
     '----------------------------------------------------------------------
     Private Sub rptmFrmRptPrint_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
+        ' The print and PDF branches close the form in Load. Mono drops that Close() while the calling
+        ' (modal) form is still the active window: the dialog is ended here, hidden before it takes the focus.
+        If gintPrintType <> emRptPrtType.即印刷 Then Me.DialogResult = DialogResult.OK : Me.Hide() : Exit Sub
+
         'ヘッダーのセット
         With Me
             .StartPosition = FormStartPosition.CenterScreen

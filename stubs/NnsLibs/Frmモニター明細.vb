@@ -1,11 +1,11 @@
-' Stand-in for the maker's search dialog Frmモニター明細 (モニター明細検索): a small modal window that
-' reads the rows of the processed table for the given conditions into a DataTable and closes itself.
+' Stand-in for the maker's search dialog Frmモニター明細 (モニター明細検索): a small window shown while it
+' reads the rows of the processed table for the given conditions into a DataTable.
 ' Only the transfer table (38 = IDO_T) is handled. Written from mFrmSK0421.5.vb (fcGet_Exec) and 13.vb.
 
 Namespace Frmモニター明細
 
     Public Class mFrmモニター明細
-        Inherits Form
+        Inherits cls共通.frmDialog
 
         Public Structure 基本項目
             Public blnWhereFlag As Boolean
@@ -52,17 +52,16 @@ Namespace Frmモニター明細
             gPara取得M = New 取得項目(60) {}
         End Sub
 
-        ' Shown is raised only on the first display, and the form is shown once per search: run on
-        ' every display instead, after the window is up.
-        Private Sub mFrmモニター明細_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
-            If Visible Then BeginInvoke(New MethodInvoker(AddressOf sub表示後))
-        End Sub
-
-        Private Sub sub表示後()
+        ''' <summary>検索中の窓を出して検索し、閉じる(呼出し側は結果の項目だけを読む)</summary>
+        Public Shadows Function ShowDialog() As DialogResult
+            ' No modal loop: under Mono with a window manager a Close() that comes while a modal form is
+            ' still being shown can be lost, and ShowDialog would never return.
+            Show()
             Refresh()
             sub検索()
-            Close()
-        End Sub
+            Hide()
+            Return DialogResult.OK
+        End Function
 
         ''' <summary>検索の実行</summary>
         Private Sub sub検索()

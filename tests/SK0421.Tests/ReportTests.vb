@@ -85,17 +85,28 @@ Public Class ReportTests
         Quit(f)
     End Sub
 
+    ''' <summary>After an output the report window is gone and the main form's box has the focus again.</summary>
+    Private Sub AssertBackOnTheMainForm(f As Form)
+        Assert.False(Application.OpenForms.OfType(Of mFrmRptPrint).Any(Function(x) x.Visible))
+        Dim blnFocused As Boolean
+        Ui(f, Sub() blnFocused = f.ActiveControl.Focused)
+        Assert.True(blnFocused)
+    End Sub
+
     <Fact>
     Public Sub F6PrintsOnThePrinterOfTheSettingsThenMessage25()
         Start("Xmlプリンター", "PDF")
         Dim f = WaitForm(Of mFrmSK0421)()
-        Dim since = DateTime.Now
-        Dim fp = Press(f, 6)
-        WaitStatus(fp, Msg(25))
-        Dim text = Printed(since)
-        Assert.Matches("駅前店 +部門振替", text)
-        Assert.Matches("郊外店 +店間移動", text)
-        Assert.False(Application.OpenForms.OfType(Of mFrmRptPrint).Any(Function(x) x.Visible))
+        For i = 1 To 2                              ' twice in a row
+            Dim since = DateTime.Now
+            Dim fp = Press(f, 6)
+            WaitStatus(fp, Msg(25))
+            Dim text = Printed(since)
+            Assert.Matches("駅前店 +部門振替", text)
+            Assert.Matches("郊外店 +店間移動", text)
+            AssertBackOnTheMainForm(f)
+            Ui(f, Sub() fp.mcntFPstrMsg = "")
+        Next
         Quit(f)
     End Sub
 
@@ -136,6 +147,7 @@ Public Class ReportTests
             Assert.Matches("9001 +1 +1 +10 +3 +10 4901234567894 ワイシャツ", text)
             Assert.Matches("3001 +2 +3 +10 +1 +10 4901234567894 ワイシャツ", text)
             Assert.DoesNotContain("9003", text)
+            AssertBackOnTheMainForm(f)
             IO.File.Delete(file)
 
             Press(f, 7)
