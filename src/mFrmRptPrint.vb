@@ -101,6 +101,15 @@ Public Class mFrmRptPrint
 
     End Sub
 
+    ' The print and PDF branches end in Load (Me.Close), so the form never shows for them. Mono would show
+    ' it first (and drop that Close while the calling modal form is active): they run Load alone.
+    Public Shadows Function ShowDialog() As DialogResult
+        If gintPrintType = emRptPrtType.即印刷 Then Return MyBase.ShowDialog()
+        Me.OnLoad(EventArgs.Empty)
+        Me.Dispose()
+        Return DialogResult.OK
+    End Function
+
     Private Sub Thread1()
         Dim del As New CreatereportDelegate(AddressOf subCreateRun)
         Viewer1.Invoke(del)
@@ -129,10 +138,6 @@ Public Class mFrmRptPrint
     '　戻値：
     '----------------------------------------------------------------------
     Private Sub rptmFrmRptPrint_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-
-        ' The print and PDF branches close the form in Load. Mono drops that Close() while the calling
-        ' (modal) form is still the active window: the dialog is ended here, hidden before it takes the focus.
-        If gintPrintType <> emRptPrtType.即印刷 Then Me.DialogResult = DialogResult.OK : Me.Hide() : Exit Sub
 
         'ヘッダーのセット
         With Me

@@ -1,11 +1,11 @@
-' Stand-in for the maker's search dialog Frmモニター明細 (モニター明細検索): a small window shown while it
-' reads the rows of the processed table for the given conditions into a DataTable.
+' Stand-in for the maker's search dialog Frmモニター明細 (モニター明細検索): it reads the rows of the
+' processed table for the given conditions into a DataTable, showing no window.
 ' Only the transfer table (38 = IDO_T) is handled. Written from mFrmSK0421.5.vb (fcGet_Exec) and 13.vb.
 
 Namespace Frmモニター明細
 
     Public Class mFrmモニター明細
-        Inherits cls共通.frmDialog
+        Inherits Form
 
         Public Structure 基本項目
             Public blnWhereFlag As Boolean
@@ -36,13 +36,6 @@ Namespace Frmモニター明細
         Private Const C_移動_T As Integer = 38
 
         Public Sub New()
-            Text = "モニター明細"
-            FormBorderStyle = FormBorderStyle.FixedDialog
-            StartPosition = FormStartPosition.CenterScreen
-            ControlBox = False
-            ShowInTaskbar = False
-            ClientSize = New Size(240, 60)
-            Controls.Add(New Label With {.Text = "検索中…", .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter})
             subPara_new()
         End Sub
 
@@ -52,14 +45,11 @@ Namespace Frmモニター明細
             gPara取得M = New 取得項目(60) {}
         End Sub
 
-        ''' <summary>検索中の窓を出して検索し、閉じる(呼出し側は結果の項目だけを読む)</summary>
+        ''' <summary>検索する(呼出し側は結果の項目だけを読む)</summary>
         Public Shadows Function ShowDialog() As DialogResult
-            ' No modal loop: under Mono with a window manager a Close() that comes while a modal form is
-            ' still being shown can be lost, and ShowDialog would never return.
-            Show()
-            Refresh()
+            ' No window: under Mono one shown and hidden here takes the focus from the caller's box only later,
+            ' after the caller has put up its message, and that box's LostFocus then clears the message.
             sub検索()
-            Hide()
             Return DialogResult.OK
         End Function
 

@@ -97,7 +97,8 @@ Public Class ReportTests
     Public Sub F6PrintsOnThePrinterOfTheSettingsThenMessage25()
         Start("Xmlプリンター", "PDF")
         Dim f = WaitForm(Of mFrmSK0421)()
-        For i = 1 To 2                              ' twice in a row
+        For i = 1 To 2                              ' twice in a row, the second from 移動先店舗To
+            If i = 2 Then Key(f, Keys.Up)           ' from 日付From back, as the keys go
             Dim since = DateTime.Now
             Dim fp = Press(f, 6)
             WaitStatus(fp, Msg(25))
@@ -105,6 +106,10 @@ Public Class ReportTests
             Assert.Matches("駅前店 +部門振替", text)
             Assert.Matches("郊外店 +店間移動", text)
             AssertBackOnTheMainForm(f)
+            ' Once the main form has handled what is pending, the box left no LostFocus behind to clear the message.
+            Ui(f, Sub() Application.DoEvents())
+            Assert.Equal(Msg(25), fp.mcntFPstrMsg)
+            Assert.Equal(If(i = 2, "txt移動先店舗To", "txt日付From"), f.ActiveControl.Name)
             Ui(f, Sub() fp.mcntFPstrMsg = "")
         Next
         Quit(f)
