@@ -105,8 +105,7 @@ Public Class mFrmRptPrint
     ' it first (and drop that Close while the calling modal form is active): they run Load alone.
     Public Shadows Function ShowDialog() As DialogResult
         If gintPrintType = emRptPrtType.即印刷 Then Return MyBase.ShowDialog()
-        Me.OnLoad(EventArgs.Empty)
-        Me.Dispose()
+        Me.OnLoad(EventArgs.Empty)                 ' its Me.Close() disposes the form, which has no window
         Return DialogResult.OK
     End Function
 
