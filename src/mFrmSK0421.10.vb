@@ -57,7 +57,9 @@ Partial Public Class mFrmSK0421
         ' Compared as numbers, not as text, so "9" is below "10". Unlike the 区分, 委託 and 客層 To
         ' handlers, this check also runs when the cancel flag, NnsErrValue or mintHomeFlag skipped
         ' the steps above.
-        If CLng(txt分類From.Text) > CLng(txt分類To.Text) Then
+        If Not IsNumeric(txt分類From.Text) Or Not IsNumeric(txt分類To.Text) Then
+            ' Text that is not a number is not compared.
+        ElseIf CLng(txt分類From.Text) > CLng(txt分類To.Text) Then
             objCommDB = gobjCommDB
             If objCommDB.FncGET_MSG(16, 16) Then
                 CntFP.mcntFPstrMsg = objCommDB.mstrMsg_1
@@ -200,7 +202,9 @@ Partial Public Class mFrmSK0421
 
             ' This check only runs when the cancel flag and NnsErrValue did not skip the checks
             ' above.
-            If CLng(txt区分From.Text) > CLng(txt区分To.Text) Then
+            If Not IsNumeric(txt区分From.Text) Or Not IsNumeric(txt区分To.Text) Then
+                ' Text that is not a number is not compared.
+            ElseIf CLng(txt区分From.Text) > CLng(txt区分To.Text) Then
                 Dim objCommDB As clsCommDB.mclsCommDB
                 objCommDB = gobjCommDB
                 If objCommDB.FncGET_MSG(16, 16) Then
@@ -369,7 +373,9 @@ Partial Public Class mFrmSK0421
 
         ' Compared as numbers, not as text. Like the 分類 To check, this runs even when the steps
         ' above were skipped.
-        If CLng(txt商品From.Text) > CLng(txt商品To.Text) Then
+        If Not IsNumeric(txt商品From.Text) Or Not IsNumeric(txt商品To.Text) Then
+            ' Text that is not a number is not compared.
+        ElseIf CLng(txt商品From.Text) > CLng(txt商品To.Text) Then
             objCommDB = gobjCommDB
             If objCommDB.FncGET_MSG(16, 16) Then
                 CntFP.mcntFPstrMsg = objCommDB.mstrMsg_1
@@ -435,7 +441,9 @@ Partial Public Class mFrmSK0421
                 mblnERR_On = True
             End If
 
-            If CLng(txt委託From.Text) > CLng(txt委託To.Text) Then
+            If Not IsNumeric(txt委託From.Text) Or Not IsNumeric(txt委託To.Text) Then
+                ' Text that is not a number is not compared.
+            ElseIf CLng(txt委託From.Text) > CLng(txt委託To.Text) Then
                 Dim objCommDB As clsCommDB.mclsCommDB
                 objCommDB = gobjCommDB
                 If objCommDB.FncGET_MSG(16, 16) Then
@@ -504,7 +512,9 @@ Partial Public Class mFrmSK0421
                 mblnERR_On = True
             End If
 
-            If CLng(txt客層From.Text) > CLng(txt客層To.Text) Then
+            If Not IsNumeric(txt客層From.Text) Or Not IsNumeric(txt客層To.Text) Then
+                ' Text that is not a number is not compared.
+            ElseIf CLng(txt客層From.Text) > CLng(txt客層To.Text) Then
                 Dim objCommDB As clsCommDB.mclsCommDB
                 objCommDB = gobjCommDB
                 If objCommDB.FncGET_MSG(16, 16) Then
@@ -588,7 +598,9 @@ Partial Public Class mFrmSK0421
             End If
             ' The slash is removed so year-month text compares as a plain number. "1234/56"
             ' becomes 123456, so later months are larger.
-            If CLng(Replace(txt年月From.Text, "/", "")) > CLng(Replace(txt年月To.Text, "/", "")) Then
+            If Not IsNumeric(Replace(txt年月From.Text, "/", "")) Or Not IsNumeric(Replace(txt年月To.Text, "/", "")) Then
+                ' Text that is not a number is not compared.
+            ElseIf CLng(Replace(txt年月From.Text, "/", "")) > CLng(Replace(txt年月To.Text, "/", "")) Then
                 Dim objCommDB As clsCommDB.mclsCommDB
                 objCommDB = gobjCommDB
                 If objCommDB.FncGET_MSG(16, 16) Then

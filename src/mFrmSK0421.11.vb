@@ -14,8 +14,8 @@ Partial Public Class mFrmSK0421
         '20040609 カーソルキーでは入力されないようにする。
         If gudt項目Data(C_年月).mintCopyFlag = 1 Then
             ' The month is copied to the To field only when From is non-empty and its digits,
-            ' reformatted as 0000/00/00, pass IsDate. Otherwise To is left as it was.
-            If e.KeyCode = System.Windows.Forms.Keys.Return Then If txt年月From.Text <> vbNullString Then If IsDate(Format(CInt(Replace(txt年月From.Text, "/", "")), "0000/00/00")) Then txt年月To.Text = Format(CInt(Replace(txt年月From.Text, "/", "")), "0000/00/00")
+            ' reformatted as 0000/00, pass IsDate. Otherwise To is left as it was.
+            If e.KeyCode = System.Windows.Forms.Keys.Return Then If txt年月From.Text <> vbNullString Then If IsDate(Format(CInt(Replace(txt年月From.Text, "/", "")), "0000/00")) Then txt年月To.Text = Format(CInt(Replace(txt年月From.Text, "/", "")), "0000/00")
         End If
 
         ' This runs only when the month has no To text field. The From month alone then sets both
@@ -119,7 +119,7 @@ Partial Public Class mFrmSK0421
         If IsDate(txt年月From.Text) Then
             mclMCalenderFrom.SelectionEnd = txt年月From.Text
         Else
-            txt年月From.Text = Format(gintSTART_Date, "0000/00")
+            txt年月From.Text = Format(CInt(Mid(gintSTART_Date, 1, 6)), "0000/00")
             mclMCalenderFrom.SelectionEnd = txt年月From.Text
         End If
         Call subタグ処理()
@@ -134,7 +134,7 @@ Partial Public Class mFrmSK0421
         If IsDate(txt年月To.Text) Then
             mclMCalenderTo.SelectionEnd = txt年月To.Text
         Else
-            txt年月To.Text = Format(gintSTART_Date, "0000/00")
+            txt年月To.Text = Format(CInt(Mid(gintSTART_Date, 1, 6)), "0000/00")
             mclMCalenderTo.SelectionEnd = txt年月To.Text
         End If
         Call subタグ処理()
@@ -153,8 +153,8 @@ Partial Public Class mFrmSK0421
         If IsDate(txt年月From.Text) Then
             mclMCalenderFrom.SelectionEnd = txt年月From.Text
         Else
-            ' The start date is passed as its plain digit string, not in the 0000/00 format.
-            mclMCalenderFrom.SelectionEnd = gintSTART_Date.ToString
+            ' The start date is passed as a 0000/00/00 date.
+            mclMCalenderFrom.SelectionEnd = Format(gintSTART_Date, "0000/00/00")
         End If
 
 
@@ -275,7 +275,9 @@ Partial Public Class mFrmSK0421
 
         ' Both codes are compared as numbers, so "9" is less than "10". A reversed range shows
         ' message 16 in panel 5 and returns the focus to To.
-        If CLng(txt店舗From.Text) > CLng(txt店舗To.Text) Then
+        If Not IsNumeric(txt店舗From.Text) Or Not IsNumeric(txt店舗To.Text) Then
+            ' Text that is not a number is not compared.
+        ElseIf CLng(txt店舗From.Text) > CLng(txt店舗To.Text) Then
             With gobjCommDB '2 大きい	
                 If .FncGET_MSG(16, 16) Then CntFP.mcntFPstrMsg = .mstrMsg_1 Else
             End With
@@ -456,7 +458,9 @@ Partial Public Class mFrmSK0421
         End If
 
         ' Staff codes are compared numerically, and a reversed range sends the focus back to To.
-        If CLng(txt担当From.Text) > CLng(txt担当To.Text) Then
+        If Not IsNumeric(txt担当From.Text) Or Not IsNumeric(txt担当To.Text) Then
+            ' Text that is not a number is not compared.
+        ElseIf CLng(txt担当From.Text) > CLng(txt担当To.Text) Then
             With gobjCommDB '2 大きい	
                 If .FncGET_MSG(16, 16) Then CntFP.mcntFPstrMsg = .mstrMsg_1 Else
             End With
@@ -589,7 +593,9 @@ Partial Public Class mFrmSK0421
 
             ' The range check runs only when no cancel or input error is pending. In the store and
             ' staff To handlers it runs regardless.
-            If CLng(txt振替区分From.Text) > CLng(txt振替区分To.Text) Then
+            If Not IsNumeric(txt振替区分From.Text) Or Not IsNumeric(txt振替区分To.Text) Then
+                ' Text that is not a number is not compared.
+            ElseIf CLng(txt振替区分From.Text) > CLng(txt振替区分To.Text) Then
                 With gobjCommDB '2 大きい	
                     If .FncGET_MSG(16, 16) Then CntFP.mcntFPstrMsg = .mstrMsg_1 Else
                 End With

@@ -26,9 +26,9 @@ Partial Public Class mFrmSK0421
         With txt時間From
             'NULLﾁｪｯｸ
             If .Text = vbNullString Then
-                ' Takes the first four characters of gintSTART_Time and formats them as a time,
-                ' e.g. 930 becomes "09:30".
-                .Text = Format(CInt(Mid(gintSTART_Time, 1, 4)), "00:00")
+                ' Takes the hours and minutes of the hhmmss gintSTART_Time and formats them as a
+                ' time, e.g. 93015 becomes "09:30".
+                .Text = Format(CInt(Mid(Format(gintSTART_Time, "000000"), 1, 4)), "00:00")
                 .Focus()
                 ' The error flag makes the handler's end set mblnChk_Cancel, so the next
                 ' LostFocus, caused by moving focus back, skips its checks once.
@@ -69,14 +69,16 @@ SKIP:
         With txt時間To
             'NULLﾁｪｯｸ
             If .Text = vbNullString Then
-                .Text = Format(CInt(Mid(gintSTART_Time, 1, 4)), "00:00")
+                .Text = Format(CInt(Mid(Format(gintSTART_Time, "000000"), 1, 4)), "00:00")
                 .Focus()
                 mblnERR_On = True
             End If
 
             ' Colons are stripped so both times compare as whole numbers, e.g. "09:30" becomes 930
-            ' and "18:00" becomes 1800. Both fields must hold only digits and colons here.
-            If CLng(Replace(Me.txt時間From.Text, ":", "", 1, -1, CompareMethod.Binary)) > CLng(Replace(Me.txt時間To.Text, ":", "", 1, -1, CompareMethod.Binary)) Then
+            ' and "18:00" becomes 1800.
+            If Not IsNumeric(Replace(Me.txt時間From.Text, ":", "", 1, -1, CompareMethod.Binary)) Or Not IsNumeric(Replace(Me.txt時間To.Text, ":", "", 1, -1, CompareMethod.Binary)) Then
+                ' Text that is not a number is not compared.
+            ElseIf CLng(Replace(Me.txt時間From.Text, ":", "", 1, -1, CompareMethod.Binary)) > CLng(Replace(Me.txt時間To.Text, ":", "", 1, -1, CompareMethod.Binary)) Then
                 Dim cDB As clsCommDB.mclsCommDB = gobjCommDB
                 ' If the message lookup fails, the panel keeps its earlier text but is still
                 ' redisplayed.
@@ -178,9 +180,10 @@ SKIP:
                 mblnERR_On = True
             End If
 
-            ' Shelf numbers compare as Long values, so both fields must hold numeric text at this
-            ' point.
-            If CLng(txt棚番号From.Text) > CLng(txt棚番号To.Text) Then
+            ' Shelf numbers compare as Long values.
+            If Not IsNumeric(txt棚番号From.Text) Or Not IsNumeric(txt棚番号To.Text) Then
+                ' Text that is not a number is not compared.
+            ElseIf CLng(txt棚番号From.Text) > CLng(txt棚番号To.Text) Then
                 Dim cDB As clsCommDB.mclsCommDB = gobjCommDB
                 If cDB.FncGET_MSG(16, 16) = False Then
                 Else

@@ -52,7 +52,9 @@ Partial Public Class mFrmSK0421
 			End If
 			' Compared as numbers, so From 9 and To 10 pass, though as text "9" sorts after "10".
 			' On failure focus returns to the To box.
-			If CLng(txt特売From.Text) > CLng(txt特売To.Text) Then
+			If Not IsNumeric(txt特売From.Text) Or Not IsNumeric(txt特売To.Text) Then
+				' Text that is not a number is not compared.
+			ElseIf CLng(txt特売From.Text) > CLng(txt特売To.Text) Then
 				With gobjCommDB
 					' The message text is only replaced when message 16/16 is found.
 					If .FncGET_MSG(16, 16) = True Then
@@ -188,8 +190,8 @@ Partial Public Class mFrmSK0421
 		
 		'掃除
 		txt日付From.Text = Format(gintSTART_Date, "0000/00/00")
-		' The first four digits of the start time become HH:MM, e.g. 143015 gives "14:30".
-		txt時間From.Text = Format(CInt(Mid(gintSTART_Time, 1, 4)), "00:00")
+		' The hours and minutes of the hhmmss start time become HH:MM, e.g. 93015 gives "09:30".
+		txt時間From.Text = Format(CInt(Mid(Format(gintSTART_Time, "000000"), 1, 4)), "00:00")
 		txt店舗From.Text = CStr(gudt項目Data(3).mlngInitFrom)
 		' 99999 means no processing store is set, so the store's own default is used.
 		If gintIni処理店舗 = 99999 Then
@@ -226,7 +228,7 @@ Partial Public Class mFrmSK0421
 		txtダミー3From.Text = CStr(gudt項目Data(C_ダミー3).mlngInitFrom)
 		
 		txt日付To.Text = Format(gintSTART_Date, "0000/00/00")
-		txt時間To.Text = Format(CInt(Mid(gintSTART_Time, 1, 4)), "00:00")
+		txt時間To.Text = Format(CInt(Mid(Format(gintSTART_Time, "000000"), 1, 4)), "00:00")
 		txt店舗To.Text = CStr(gudt項目Data(3).mlngInitTo)
 		If gintIni処理店舗 = 99999 Then
 			txt移動先店舗To.Text = CStr(gudt項目Data(3).mlngInitTo)

@@ -82,7 +82,9 @@ Partial Public Class mFrmSK0421
                 End If
                 ' Removing the slashes turns yyyy/mm/dd into the integer yyyymmdd, so numeric
                 ' order matches date order. Both fields are expected to hold that form here.
-                If CLng(Replace(txt発注日付From.Text, "/", "")) > CLng(Replace(txt発注日付To.Text, "/", "")) Then
+                If Not IsNumeric(Replace(txt発注日付From.Text, "/", "")) Or Not IsNumeric(Replace(txt発注日付To.Text, "/", "")) Then
+                    ' Text that is not a number is not compared.
+                ElseIf CLng(Replace(txt発注日付From.Text, "/", "")) > CLng(Replace(txt発注日付To.Text, "/", "")) Then
                     '開始＞終了でｴﾗｰ
                     With gobjCommDB
                         ' If the message lookup returns False, the previous message text stays.
@@ -230,7 +232,9 @@ Partial Public Class mFrmSK0421
                     mblnERR_On = True
                 End If
                 ' Both fields must hold numeric text; CLng is applied directly to the text.
-                If CLng(txt端末番号From.Text) > CLng(txt端末番号To.Text) Then
+                If Not IsNumeric(txt端末番号From.Text) Or Not IsNumeric(txt端末番号To.Text) Then
+                    ' Text that is not a number is not compared.
+                ElseIf CLng(txt端末番号From.Text) > CLng(txt端末番号To.Text) Then
                     '開始＞終了でｴﾗｰ
                     With gobjCommDB
                         If .FncGET_MSG(16, 16) Then CntFP.mcntFPstrMsg = .mstrMsg_1
@@ -378,7 +382,9 @@ Partial Public Class mFrmSK0421
         End If
         ' This check sits outside the skip branch. It runs even when the previous field was in
         ' error or the home path was taken.
-        If CLng(txt部門From.Text) > CLng(txt部門To.Text) Then
+        If Not IsNumeric(txt部門From.Text) Or Not IsNumeric(txt部門To.Text) Then
+            ' Text that is not a number is not compared.
+        ElseIf CLng(txt部門From.Text) > CLng(txt部門To.Text) Then
             '開始＞終了でｴﾗｰ
             With gobjCommDB
                 If .FncGET_MSG(16, 16) Then CntFP.mcntFPstrMsg = .mstrMsg_1
@@ -546,7 +552,9 @@ Partial Public Class mFrmSK0421
                     .Focus()
                     mblnERR_On = True
                 End If
-                If CLng(txt酒級From.Text) > CLng(txt酒級To.Text) Then
+                If Not IsNumeric(txt酒級From.Text) Or Not IsNumeric(txt酒級To.Text) Then
+                    ' Text that is not a number is not compared.
+                ElseIf CLng(txt酒級From.Text) > CLng(txt酒級To.Text) Then
                     '開始＞終了でｴﾗｰ
                     With gobjCommDB
                         If .FncGET_MSG(16, 16) Then CntFP.mcntFPstrMsg = .mstrMsg_1
@@ -695,7 +703,9 @@ Partial Public Class mFrmSK0421
             End With
         End If
         ' Like the department check, this runs regardless of the skip branch or the home path.
-        If CLng(txt顧客From.Text) > CLng(txt顧客To.Text) Then
+        If Not IsNumeric(txt顧客From.Text) Or Not IsNumeric(txt顧客To.Text) Then
+            ' Text that is not a number is not compared.
+        ElseIf CLng(txt顧客From.Text) > CLng(txt顧客To.Text) Then
             '開始＞終了でｴﾗｰ
             With gobjCommDB
                 If .FncGET_MSG(16, 16) Then CntFP.mcntFPstrMsg = .mstrMsg_1

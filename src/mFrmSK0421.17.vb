@@ -97,7 +97,9 @@ Partial Public Class mFrmSK0421
         End If
 
         '大小チェック
-        If CLng(Me.txt大分類From.Text) > CLng(Me.txt大分類To.Text) Then
+        If Not IsNumeric(Me.txt大分類From.Text) Or Not IsNumeric(Me.txt大分類To.Text) Then
+            ' Text that is not a number is not compared.
+        ElseIf CLng(Me.txt大分類From.Text) > CLng(Me.txt大分類To.Text) Then
 
             objCommDB = gobjCommDB
 
@@ -314,7 +316,9 @@ Partial Public Class mFrmSK0421
             End If
 
             '大小チェック
-            If CLng(Me.txtダミー2From.Text) > CLng(Me.txtダミー2To.Text) Then
+            If Not IsNumeric(Me.txtダミー2From.Text) Or Not IsNumeric(Me.txtダミー2To.Text) Then
+                ' Text that is not a number is not compared.
+            ElseIf CLng(Me.txtダミー2From.Text) > CLng(Me.txtダミー2To.Text) Then
 
                 objCommDB = gobjCommDB
 
@@ -460,7 +464,9 @@ Partial Public Class mFrmSK0421
         End If
 
         '大小チェック
-        If CLng(Me.txt移動先店舗From.Text) > CLng(Me.txt移動先店舗To.Text) Then
+        If Not IsNumeric(Me.txt移動先店舗From.Text) Or Not IsNumeric(Me.txt移動先店舗To.Text) Then
+            ' Text that is not a number is not compared.
+        ElseIf CLng(Me.txt移動先店舗From.Text) > CLng(Me.txt移動先店舗To.Text) Then
 
             objCommDB = gobjCommDB
 

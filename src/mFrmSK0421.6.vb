@@ -294,6 +294,7 @@ Partial Public Class mFrmSK0421
                         objReport.ShowDialog()
                         ' objReport is created once per key press, so after it is released no
                         ' second dialog can open in the same call.
+                        objReport.Dispose()
                         objReport = Nothing
                     End If
                 End If
@@ -321,6 +322,7 @@ Partial Public Class mFrmSK0421
                     If mdecRec_Cnt > 0 Then
                         gintPrintType = 2
                         objReport.ShowDialog()
+                        objReport.Dispose()
                         objReport = Nothing
                     End If
 
@@ -369,6 +371,7 @@ Partial Public Class mFrmSK0421
                         If intRtn = 0 Then
                             gintPrintType = 3
                             objReport.ShowDialog()
+                            objReport.Dispose()
                             objReport = Nothing
                         End If
                     Else                                '2003/04/03
@@ -461,12 +464,12 @@ Partial Public Class mFrmSK0421
             Case Else
                 With gFrmMs_Get
                     ' These master kinds are looked up within one store. The dialog opens only
-                    ' when store input is enabled and the store range is a single store; otherwise
-                    ' intResult stays 0 and nothing is shown. The store text is converted to Long
-                    ' here, so it must be numeric.
+                    ' when store input is enabled and the store range is a single numeric store;
+                    ' otherwise intResult stays 0 and nothing is shown. The store text is converted
+                    ' to Long here.
                     If (intFromCd = 4) Or (intFromCd = C_商品) Or _
                        (intFromCd = C_区分) Or (intFromCd = 20) Or (intFromCd = C_ダミー1) Then
-                        If gudt項目Data(3).mintFlag = 1 Then	    '店舗から入力可能
+                        If gudt項目Data(3).mintFlag = 1 And IsNumeric(txt店舗From.Text) Then	    '店舗から入力可能
                             If gudt項目Data(3).mintToTxtFlag = 1 Then  'To入力フラグがON
                                 If txt店舗From.Text = txt店舗To.Text Then   '店舗From/Toが１店舗の場合
                                     .mlngInCond1_From = txt店舗From.Text

@@ -260,7 +260,9 @@ Partial Public Class mFrmSK0421
         ' This runs on every branch, including the Home and cancel paths. CLng compares the values
         ' as numbers, so From "10" and To "9" is an error even though the string "10" sorts before
         ' "9".
-        If CLng(txtクラスFrom.Text) > CLng(txtクラスTo.Text) Then
+        If Not IsNumeric(txtクラスFrom.Text) Or Not IsNumeric(txtクラスTo.Text) Then
+            ' Text that is not a number is not compared.
+        ElseIf CLng(txtクラスFrom.Text) > CLng(txtクラスTo.Text) Then
             With gobjCommDB
                 ' mcntFPstrMsg is set only when the message lookup succeeds; otherwise whatever
                 ' text it already held is shown.
@@ -879,7 +881,9 @@ Partial Public Class mFrmSK0421
 
             ' Only the To handler compares the pair, so a From changed after To is checked only
             ' when To next loses focus.
-            If CLng(txtダミー1From.Text) > CLng(txtダミー1To.Text) Then
+            If Not IsNumeric(txtダミー1From.Text) Or Not IsNumeric(txtダミー1To.Text) Then
+                ' Text that is not a number is not compared.
+            ElseIf CLng(txtダミー1From.Text) > CLng(txtダミー1To.Text) Then
                 With gobjCommDB
                     blnRet = .FncGET_MSG(16, 16)
                     If blnRet = True Then
@@ -1001,7 +1005,9 @@ Partial Public Class mFrmSK0421
 
             End If
 
-            If CLng(txtダミー3From.Text) > CLng(txtダミー3To.Text) Then
+            If Not IsNumeric(txtダミー3From.Text) Or Not IsNumeric(txtダミー3To.Text) Then
+                ' Text that is not a number is not compared.
+            ElseIf CLng(txtダミー3From.Text) > CLng(txtダミー3To.Text) Then
                 With gobjCommDB
                     blnRet = .FncGET_MSG(16, 16)
                     If blnRet = True Then

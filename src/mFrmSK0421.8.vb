@@ -210,7 +210,9 @@ Partial Public Class mFrmSK0421
         ' The range check runs on every exit from To, including the restore and skipped paths, so
         ' From must also hold a number here. The values are compared as numbers, not text: From
         ' "10" against To "9" is an error, although "10" sorts before "9" as a string.
-        If CLng(txtメーカーFrom.Text) > CLng(txtメーカーTo.Text) Then
+        If Not IsNumeric(txtメーカーFrom.Text) Or Not IsNumeric(txtメーカーTo.Text) Then
+            ' Text that is not a number is not compared.
+        ElseIf CLng(txtメーカーFrom.Text) > CLng(txtメーカーTo.Text) Then
             objCommDB = gobjCommDB
             ' The fetched text is copied into the panel only when FncGET_MSG returns True. If it
             ' fails, the panel is redrawn with whatever message it already holds, and the error
@@ -544,7 +546,9 @@ Partial Public Class mFrmSK0421
 
         ' As with the maker, this numeric range check runs on every exit from To, whatever path
         ' came before it.
-        If CLng(txtレジ番号From.Text) > CLng(txtレジ番号To.Text) Then
+        If Not IsNumeric(txtレジ番号From.Text) Or Not IsNumeric(txtレジ番号To.Text) Then
+            ' Text that is not a number is not compared.
+        ElseIf CLng(txtレジ番号From.Text) > CLng(txtレジ番号To.Text) Then
             objCommDB = gobjCommDB
             blnRtn = objCommDB.FncGET_MSG(16, 16)
             If blnRtn = True Then
@@ -818,7 +822,9 @@ Partial Public Class mFrmSK0421
 
         ' This numeric range check also runs on every exit from To, even after the restore or a
         ' skipped check.
-        If CLng(txt仕入From.Text) > CLng(txt仕入To.Text) Then
+        If Not IsNumeric(txt仕入From.Text) Or Not IsNumeric(txt仕入To.Text) Then
+            ' Text that is not a number is not compared.
+        ElseIf CLng(txt仕入From.Text) > CLng(txt仕入To.Text) Then
             objCommDB = gobjCommDB
             blnRtn = objCommDB.FncGET_MSG(16, 16)
             If blnRtn = True Then

@@ -172,7 +172,9 @@ Partial Public Class mFrmSK0421
 
             ' Removing the slashes turns yyyy/mm/dd into the number yyyymmdd, so numeric order
             ' matches date order. For example, "1234/05/06" becomes 12340506.
-            If CLng(Replace(txt伝票日付From.Text, "/", "")) > CLng(Replace(txt伝票日付To.Text, "/", "")) Then
+            If Not IsNumeric(Replace(txt伝票日付From.Text, "/", "")) Or Not IsNumeric(Replace(txt伝票日付To.Text, "/", "")) Then
+                ' Text that is not a number is not compared.
+            ElseIf CLng(Replace(txt伝票日付From.Text, "/", "")) > CLng(Replace(txt伝票日付To.Text, "/", "")) Then
                 With gobjCommDB
                     ' The panel text is replaced only if message 16,16 is found. Otherwise the
                     ' panel is redisplayed with whatever text it already held.
@@ -278,7 +280,7 @@ Partial Public Class mFrmSK0421
         If IsDate(txt伝票日付From.Text) Then
             mclMCalenderFrom.SelectionEnd = CDate(txt伝票日付From.Text)
         Else
-            mclMCalenderFrom.SelectionEnd = CDate(gintSTART_Date.ToString)
+            mclMCalenderFrom.SelectionEnd = CDate(Format(gintSTART_Date, "0000/00/00"))
         End If
         Call subタグ処理()
         mclMCalenderFrom.Focus()
@@ -345,7 +347,9 @@ Partial Public Class mFrmSK0421
             End If
 
             ' The numbers are compared as numbers, not text, so "9" is below "10".
-            If CLng(txt伝票番号From.Text) > CLng(txt伝票番号To.Text) Then
+            If Not IsNumeric(txt伝票番号From.Text) Or Not IsNumeric(txt伝票番号To.Text) Then
+                ' Text that is not a number is not compared.
+            ElseIf CLng(txt伝票番号From.Text) > CLng(txt伝票番号To.Text) Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
                         CntFP.mcntFPstrMsg = .mstrMsg_1
@@ -461,7 +465,9 @@ Partial Public Class mFrmSK0421
             End If
 
             ' The slashes are removed for a yyyymmdd numeric comparison, as with slip date.
-            If CLng(Replace(txt入荷日付From.Text, "/", "")) > CLng(Replace(txt入荷日付To.Text, "/", "")) Then
+            If Not IsNumeric(Replace(txt入荷日付From.Text, "/", "")) Or Not IsNumeric(Replace(txt入荷日付To.Text, "/", "")) Then
+                ' Text that is not a number is not compared.
+            ElseIf CLng(Replace(txt入荷日付From.Text, "/", "")) > CLng(Replace(txt入荷日付To.Text, "/", "")) Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
                         CntFP.mcntFPstrMsg = .mstrMsg_1
@@ -560,7 +566,7 @@ Partial Public Class mFrmSK0421
         If IsDate(txt入荷日付From.Text) Then
             mclMCalenderFrom.SelectionEnd = CDate(txt入荷日付From.Text)
         Else
-            mclMCalenderFrom.SelectionEnd = CDate(gintSTART_Date.ToString)
+            mclMCalenderFrom.SelectionEnd = CDate(Format(gintSTART_Date, "0000/00/00"))
         End If
         Call subタグ処理()
         mclMCalenderFrom.Focus()
@@ -668,7 +674,9 @@ Partial Public Class mFrmSK0421
 
             ' The slashes are removed for a yyyymmdd numeric comparison. A From later than To
             ' keeps focus on To.
-            If CLng(Replace(txt日付From.Text, "/", "")) > CLng(Replace(txt日付To.Text, "/", "")) Then
+            If Not IsNumeric(Replace(txt日付From.Text, "/", "")) Or Not IsNumeric(Replace(txt日付To.Text, "/", "")) Then
+                ' Text that is not a number is not compared.
+            ElseIf CLng(Replace(txt日付From.Text, "/", "")) > CLng(Replace(txt日付To.Text, "/", "")) Then
                 With gobjCommDB
                     If .FncGET_MSG(16, 16) Then
                         CntFP.mcntFPstrMsg = .mstrMsg_1
@@ -730,7 +738,7 @@ Partial Public Class mFrmSK0421
         If IsDate(txt日付From.Text) Then
             mclMCalenderFrom.SelectionEnd = CDate(txt日付From.Text)
         Else
-            mclMCalenderFrom.SelectionEnd = CDate(gintSTART_Date.ToString)
+            mclMCalenderFrom.SelectionEnd = CDate(Format(gintSTART_Date, "0000/00/00"))
         End If
         Call subタグ処理()
         mclMCalenderFrom.Focus()

@@ -123,6 +123,13 @@ Public Class ConditionTests
         Assert.Equal("20", Box("部門From").Text)
         Assert.Equal("婦人", Lbl("部門NmFrom"))
         Assert.Equal("20", Box("部門To").Text)          ' Home also copies From to To
+        Ui(f, Sub()
+                  Box("部門To").Focus()
+                  Box("部門To").Text = ""
+              End Sub)
+        Key(f, Keys.Home)                               ' the emptied box is left for the lookup
+        Pick("30")
+        Assert.Equal("30", Box("部門To").Text)
 
         Ui(f, Sub() Box("移動先店舗To").Focus())
         Raise(Box("移動先店舗To"), "OnDoubleClick", EventArgs.Empty)
@@ -157,6 +164,16 @@ Public Class ConditionTests
         Raise(cal, "OnDateSelected", New DateRangeEventArgs(New Date(2026, 11, 3), New Date(2026, 11, 3)))
         Assert.Equal("2026/11/03", Box("日付From").Text)
         Assert.False(cal.Visible)
+
+        ' A row without To box opens its calendar on a caption click, on the start date when From is no date.
+        gudt項目Data(1).mintToTxtFlag = 0
+        Ui(f, Sub()
+                  Box("日付From").Focus()
+                  Box("日付From").Text = ""
+              End Sub)
+        Raise(Ctl(Of Label)(f, "lbl日付"), "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
+        Assert.True(cal.Visible)
+        Assert.Equal(Date.Today, cal.SelectionEnd)
         Quit(f)
     End Sub
 
@@ -192,6 +209,11 @@ Public Class ConditionTests
               End Sub)
         Key(f, Keys.Enter)
         Assert.Equal("2026/12/01", Box("日付To").Text)
+        gudt項目Data(24).mintCopyFlag = 1               ' 年月, a month row (off in this screen)
+        gudt項目Data(24).mintToTxtFlag = 1
+        Ui(f, Sub() Box("年月From").Text = "2026/11")
+        Raise(Box("年月From"), "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal("2026/11", Box("年月To").Text)
         Quit(f)
     End Sub
 
@@ -222,7 +244,9 @@ Public Class ConditionTests
         Enter("移動先店舗To", "3")
         Enter("日付From", "2026/01/05")
         Enter("伝票番号From", "1001", "商品From")
+        gintSTART_Time = 93015                          ' started at 09:30:15
         Key(f, Keys.F3)
+        Assert.Equal("09:30", Box("時間From").Text)
         Dim today = Format(CInt(Date.Today.ToString("yyyyMMdd")), "0000/00/00")
         Assert.Equal({"0", "0", "99999", "9999", today, today, "0", "", ""},
                      {Box("店舗From").Text, Box("移動先店舗From").Text, Box("移動先店舗To").Text, Box("部門To").Text, Box("日付From").Text,
