@@ -1,6 +1,6 @@
 ' Stand-in for the maker's master reader classes clsTENPO .. clsMIXMT: each reads its master table
 ' (company first, store-scoped masters also by store) into the caller's DataTable, and a few read one
-' record. Written from how SK0421 calls them (ModSK0421_Main.vb, mFrmSK0421.5/6/7/10/11/16.vb).
+' record. Written from how SK0421 calls them (ModSK0421_Main.vb, mFrmSK0421 name lookups).
 
 Namespace clsMaster
 

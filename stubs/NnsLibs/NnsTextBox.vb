@@ -1,7 +1,7 @@
 ' Stand-in for the maker's input box control NnsTextBox: a TextBox that checks its own text when
 ' it loses focus (byte length, allowed characters, maximum value) and flags the result in
 ' NnsErrValue before the form's LostFocus handlers run. Return moves on to the next box.
-' Written from how SK0421 calls it (mFrmSK0421.4.vb, .6.vb, .9.vb-.17.vb).
+' Written from how SK0421 calls it (the mFrmSK0421 condition handlers).
 
 Namespace NnsTextBox
 

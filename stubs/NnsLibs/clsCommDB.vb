@@ -1,6 +1,6 @@
 ' Stand-in for the maker's shared library clsCommDB (common DB class): settings file, DB connection,
 ' system date, message master, log, CSV/PDF save dialog and file writes, print serial number.
-' Written from how SK0421 calls it (ModSK0421_Main.vb, mFrmSK0421.5.vb, mFrmRptPrint.vb).
+' Written from how SK0421 calls it (ModSK0421_Main.vb, mFrmSK0421.印刷_CSV.vb, mFrmRptPrint.vb).
 
 Namespace clsCommDB
 

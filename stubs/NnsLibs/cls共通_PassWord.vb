@@ -1,6 +1,6 @@
 ' Stand-in for the maker's password dialog cls共通.mFrmPassWord: a small modal form with a masked
 ' box; the entered number is left in mintPassWord (0 when empty, not a number, or cancelled).
-' Written from how SK0421 calls it (mFrmSK0421.5.vb subTANTO_Get, FrmSK0421___.vb sub処理開始).
+' Written from how SK0421 calls it (mFrmSK0421.印刷_CSV.vb subTANTO_Get, FrmSK0421_設定.vb sub処理開始).
 
 Namespace cls共通
 

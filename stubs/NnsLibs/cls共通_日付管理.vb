@@ -1,5 +1,5 @@
 ' Stand-in for the maker's shared class cls共通.mCls日付管理: turns a range of fiscal months
-' (yyyymm) and the closing day into a date range (yyyymmdd). Written from mFrmSK0421.11.vb's calls.
+' (yyyymm) and the closing day into a date range (yyyymmdd). Written from mFrmSK0421's 年月 calls.
 Namespace cls共通
 
     Public Class mCls日付管理

@@ -1,6 +1,6 @@
 ' Stand-in for the maker's function-key panel control (cntFkeyPanel / cntFkeyPanel86):
 ' a message line, 24 key buttons in two rows of 12, and a progress bar.
-' Written from how SK0421 calls it (mFrmSK0421.4.vb, .5.vb, .6.vb, FrmSK0421___.vb).
+' Written from how SK0421 calls it (mFrmSK0421.Shown_画面定義.vb, .印刷_CSV.vb, .Fキー_名称取得.vb, FrmSK0421_設定.vb).
 
 Namespace cntFkeyPanel
 

@@ -1,6 +1,6 @@
 ' Stand-in for the maker's header panel control (cntHaedPanel.cntHeadPanel / cntHaedPanel86):
 ' title on the left; user name, version, store, terminal and staff on the right.
-' Written from how SK0421 calls it (mFrmSK0421.4.vb, .5.vb, .6.vb, FrmSK0421___.vb).
+' Written from how SK0421 calls it (mFrmSK0421.Shown_画面定義.vb, .印刷_CSV.vb, .Fキー_名称取得.vb, FrmSK0421_設定.vb).
 
 Namespace cntHaedPanel
 

@@ -1,6 +1,6 @@
 ' Stand-in for the maker's code/name lookup dialog frmMASTER_GET.mfrmMASTER_GET: lists code and
 ' name of one master for the company and returns the picked row in mblnOutFlag/mlngOutCD/mstrOutNM.
-' Written from how SK0421 calls it (mFrmSK0421.6.vb subHome_Key_Down, ModSK0421_Main.vb).
+' Written from how SK0421 calls it (mFrmSK0421.Fキー_名称取得.vb subHome_Key_Down, ModSK0421_Main.vb).
 
 Namespace frmMASTER_GET
 
