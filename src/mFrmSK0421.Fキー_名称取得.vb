@@ -253,13 +253,13 @@ Partial Public Class mFrmSK0421
 
         Select Case e
 
-            Case 1                                     ' 終了キーが押された時の処理
+            Case F終了                                  ' 終了キーが押された時の処理
                 Me.Close()
 
-            Case 3                                     ' Ｒｔｎキーが押された時の処理
+            Case F中止                                  ' 中止キーが押された時の処理
                 sub画面初期化()
 
-            Case 5                                     ' Ｆ1キーが押された時の処理
+            Case F印刷                                  ' 表示キーが押された時の処理
                 ' While an error is flagged, every output key only shows message 17 and neither
                 ' searches nor prints.
                 If mblnERR_On = True Then
@@ -298,7 +298,7 @@ Partial Public Class mFrmSK0421
                         objReport = Nothing
                     End If
                 End If
-            Case 6                                     ' Ｆ2キーが押された時の処理
+            Case F即印刷                                ' 即印字キーが押された時の処理
                 If mblnERR_On = True Then
                     With gobjCommDB         '2006/03/03
                         If .FncGET_MSG(17, 17) = True Then
@@ -329,14 +329,14 @@ Partial Public Class mFrmSK0421
                     With gobjCommDB
                         ' This message is shown after the print step whether or not any rows were
                         ' found.
-                        If .FncGET_MSG(C_伝票日付, C_伝票日付) = True Then
+                        If .FncGET_MSG(25, 25) = True Then
                             CntFP.mcntFPstrMsg = .mstrMsg_1
                         End If
                     End With
                     CntFP.cntsubFP_Disp(5)
                 End If
 
-            Case 7                                     ' Ｆ3キーが押された時の処理
+            Case FＰＤＦ                                ' ＰＤＦキーが押された時の処理
                 If mblnERR_On = True Then
                     With gobjCommDB
                         If .FncGET_MSG(17, 17) = True Then
@@ -361,7 +361,7 @@ Partial Public Class mFrmSK0421
                         ' The message is shown before the PDF output step, so it stays visible
                         ' while that step runs.
                         With gobjCommDB         '2006/03/02
-                            If .FncGET_MSG(C_ダミー1, C_ダミー1) = True Then
+                            If .FncGET_MSG(28, 28) = True Then
                                 CntFP.mcntFPstrMsg = .mstrMsg_1
                             End If
                         End With
@@ -383,7 +383,7 @@ Partial Public Class mFrmSK0421
                     End If
                 End If
 
-            Case 8                                     ' Ｆ4キーが押された時の処理
+            Case FＣＳＶ                                ' ＣＳＶキーが押された時の処理
                 'システムエラーを検知
                 If mblnERR_On = True Then
                     With gobjCommDB
@@ -467,10 +467,10 @@ Partial Public Class mFrmSK0421
                     ' when store input is enabled and the store range is a single numeric store;
                     ' otherwise intResult stays 0 and nothing is shown. The store text is converted
                     ' to Long here.
-                    If (intFromCd = 4) Or (intFromCd = C_商品) Or _
-                       (intFromCd = C_区分) Or (intFromCd = 20) Or (intFromCd = C_ダミー1) Then
-                        If gudt項目Data(3).mintFlag = 1 And IsNumeric(txt店舗From.Text) Then	    '店舗から入力可能
-                            If gudt項目Data(3).mintToTxtFlag = 1 Then  'To入力フラグがON
+                    If (intFromCd = 4) Or (intFromCd = 10) Or _
+                       (intFromCd = 18) Or (intFromCd = 20) Or (intFromCd = 28) Then
+                        If gudt項目Data(C_店舗).mintFlag = 1 And IsNumeric(txt店舗From.Text) Then	    '店舗から入力可能
+                            If gudt項目Data(C_店舗).mintToTxtFlag = 1 Then  'To入力フラグがON
                                 If txt店舗From.Text = txt店舗To.Text Then   '店舗From/Toが１店舗の場合
                                     .mlngInCond1_From = txt店舗From.Text
                                     .mlngInCond1_To = txt店舗To.Text

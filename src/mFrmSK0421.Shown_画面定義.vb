@@ -14,26 +14,26 @@ Partial Public Class mFrmSK0421
     Private Sub FrmSK0421_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         '入力項目格納
-        cntTextBox(1) = txt日付From
-        cntTextBox(2) = txt時間From
-        cntTextBox(3) = txt店舗From
-        cntTextBox(4) = txt大分類From
-        cntTextBox(5) = txt分類From
-        cntTextBox(6) = txt部門From
-        cntTextBox(7) = txt仕入From
-        cntTextBox(8) = txtメーカーFrom
-        cntTextBox(9) = txtクラスFrom
+        cntTextBox(C_日付) = txt日付From
+        cntTextBox(C_時間) = txt時間From
+        cntTextBox(C_店舗) = txt店舗From
+        cntTextBox(C_大分) = txt大分類From
+        cntTextBox(C_分類) = txt分類From
+        cntTextBox(C_部門) = txt部門From
+        cntTextBox(C_仕入) = txt仕入From
+        cntTextBox(C_メーカー) = txtメーカーFrom
+        cntTextBox(C_クラス) = txtクラスFrom
         cntTextBox(C_商品) = txt商品From
         cntTextBox(C_担当) = txt担当From
         cntTextBox(C_顧客) = txt顧客From
-        cntTextBox(13) = txt客層From
+        cntTextBox(C_客層) = txt客層From
         cntTextBox(C_酒級) = txt酒級From
         cntTextBox(C_レジ番号) = txtレジ番号From
-        cntTextBox(16) = txt棚番号From
-        cntTextBox(17) = txt端末番号From
+        cntTextBox(C_棚番号) = txt棚番号From
+        cntTextBox(C_端末番号) = txt端末番号From
         cntTextBox(C_区分) = txt区分From
         cntTextBox(C_振替区分) = txt振替区分From
-        cntTextBox(20) = txt伝票番号From
+        cntTextBox(C_伝票番号) = txt伝票番号From
         cntTextBox(C_特売) = txt特売From
         cntTextBox(C_委託) = txt委託From
         cntTextBox(C_移動先店舗) = txt移動先店舗From
@@ -46,16 +46,16 @@ Partial Public Class mFrmSK0421
         cntTextBox(C_ダミー3) = txtダミー3From
 
         ' Each To box sits 30 slots after its From box. For example, 日付 is at 1 and 31, and 店舗 is
-        ' at 3 and 33, whatever name the constant uses.
+        ' at 3 and 33.
         cntTextBox(31) = txt日付To
         cntTextBox(32) = txt時間To
-        cntTextBox(C_発注_T) = txt店舗To
+        cntTextBox(33) = txt店舗To
         cntTextBox(34) = txt大分類To
         cntTextBox(35) = txt分類To
-        cntTextBox(C_仕入_T) = txt部門To
+        cntTextBox(36) = txt部門To
         cntTextBox(37) = txt仕入To
-        cntTextBox(C_移動_T) = txtメーカーTo
-        cntTextBox(C_棚卸_T) = txtクラスTo
+        cntTextBox(38) = txtメーカーTo
+        cntTextBox(39) = txtクラスTo
         cntTextBox(40) = txt商品To
         cntTextBox(41) = txt担当To
         cntTextBox(42) = txt顧客To
@@ -119,61 +119,61 @@ Partial Public Class mFrmSK0421
 
         '画面初期化
         CntFP.mcntFPintF_FUNC(0) = True
-        CntFP.mcntFPintF_FUNC(1) = True
-        CntFP.mcntFPstrL_NAME(1) = "F1"
-        CntFP.mcntFPstrB_NAME(1) = "終了"
-        CntFP.mcntFPcolBColor(1) = System.Drawing.Color.LightCoral
-        CntFP.mcntFPcolFColor(1) = System.Drawing.Color.Black
+        CntFP.mcntFPintF_FUNC(F終了) = True
+        CntFP.mcntFPstrL_NAME(F終了) = "F1"
+        CntFP.mcntFPstrB_NAME(F終了) = "終了"
+        CntFP.mcntFPcolBColor(F終了) = System.Drawing.Color.LightCoral
+        CntFP.mcntFPcolFColor(F終了) = System.Drawing.Color.Black
 
         ' F3 starts disabled and is shown red on pink.
-        CntFP.mcntFPintF_FUNC(3) = False
-        CntFP.mcntFPstrL_NAME(3) = "F3"
-        CntFP.mcntFPstrB_NAME(3) = "中止"
-        CntFP.mcntFPcolBColor(3) = System.Drawing.Color.LightPink
-        CntFP.mcntFPcolFColor(3) = System.Drawing.Color.Red
+        CntFP.mcntFPintF_FUNC(F中止) = False
+        CntFP.mcntFPstrL_NAME(F中止) = "F3"
+        CntFP.mcntFPstrB_NAME(F中止) = "中止"
+        CntFP.mcntFPcolBColor(F中止) = System.Drawing.Color.LightPink
+        CntFP.mcntFPcolFColor(F中止) = System.Drawing.Color.Red
 
-        CntFP.mcntFPintF_FUNC(5) = True
-        CntFP.mcntFPstrL_NAME(5) = "F5"
-        CntFP.mcntFPstrB_NAME(5) = "表示"
-        CntFP.mcntFPcolBColor(5) = gcolB表示
-        CntFP.mcntFPcolFColor(5) = gcolF表示
+        CntFP.mcntFPintF_FUNC(F印刷) = True
+        CntFP.mcntFPstrL_NAME(F印刷) = "F5"
+        CntFP.mcntFPstrB_NAME(F印刷) = "表示"
+        CntFP.mcntFPcolBColor(F印刷) = gcolB表示
+        CntFP.mcntFPcolFColor(F印刷) = gcolF表示
 
-        CntFP.mcntFPintF_FUNC(6) = True
-        CntFP.mcntFPstrL_NAME(6) = "F6"
-        CntFP.mcntFPstrB_NAME(6) = "即印字"
-        CntFP.mcntFPcolBColor(6) = gcolB即印字
-        CntFP.mcntFPcolFColor(6) = gcolF即印字
+        CntFP.mcntFPintF_FUNC(F即印刷) = True
+        CntFP.mcntFPstrL_NAME(F即印刷) = "F6"
+        CntFP.mcntFPstrB_NAME(F即印刷) = "即印字"
+        CntFP.mcntFPcolBColor(F即印刷) = gcolB即印字
+        CntFP.mcntFPcolFColor(F即印刷) = gcolF即印字
 
-        CntFP.mcntFPintF_FUNC(7) = True
-        CntFP.mcntFPstrL_NAME(7) = "F7"
-        CntFP.mcntFPstrB_NAME(7) = "ＰＤＦ"
-        CntFP.mcntFPcolBColor(7) = gcolBＰＤＦ
-        CntFP.mcntFPcolFColor(7) = gcolFＰＤＦ
+        CntFP.mcntFPintF_FUNC(FＰＤＦ) = True
+        CntFP.mcntFPstrL_NAME(FＰＤＦ) = "F7"
+        CntFP.mcntFPstrB_NAME(FＰＤＦ) = "ＰＤＦ"
+        CntFP.mcntFPcolBColor(FＰＤＦ) = gcolBＰＤＦ
+        CntFP.mcntFPcolFColor(FＰＤＦ) = gcolFＰＤＦ
 
-        CntFP.mcntFPintF_FUNC(8) = True
-        CntFP.mcntFPstrL_NAME(8) = "F8"
-        CntFP.mcntFPstrB_NAME(8) = "ＣＳＶ"
-        CntFP.mcntFPcolBColor(8) = gcolBＣＳＶ
-        CntFP.mcntFPcolFColor(8) = gcolFＣＳＶ
+        CntFP.mcntFPintF_FUNC(FＣＳＶ) = True
+        CntFP.mcntFPstrL_NAME(FＣＳＶ) = "F8"
+        CntFP.mcntFPstrB_NAME(FＣＳＶ) = "ＣＳＶ"
+        CntFP.mcntFPcolBColor(FＣＳＶ) = gcolBＣＳＶ
+        CntFP.mcntFPcolFColor(FＣＳＶ) = gcolFＣＳＶ
 
         '担当者
-        CntFP.mcntFPintF_FUNC(13) = False
+        CntFP.mcntFPintF_FUNC(F担当) = False
         ' The second-row staff and settings keys start disabled.
-        CntFP.mcntFPstrL_NAME(13) = "F1 "
-        CntFP.mcntFPstrB_NAME(13) = "担当者"
-        CntFP.mcntFPcolBColor(13) = System.Drawing.Color.LightGray
-        CntFP.mcntFPcolFColor(13) = System.Drawing.Color.Black
+        CntFP.mcntFPstrL_NAME(F担当) = "F1 "
+        CntFP.mcntFPstrB_NAME(F担当) = "担当者"
+        CntFP.mcntFPcolBColor(F担当) = System.Drawing.Color.LightGray
+        CntFP.mcntFPcolFColor(F担当) = System.Drawing.Color.Black
 
         '設定
-        CntFP.mcntFPintF_FUNC(17) = False
-        CntFP.mcntFPstrL_NAME(17) = "F5 "
-        CntFP.mcntFPstrB_NAME(17) = "設定"
-        CntFP.mcntFPcolBColor(17) = System.Drawing.Color.LightGray
-        CntFP.mcntFPcolFColor(17) = System.Drawing.Color.Black
+        CntFP.mcntFPintF_FUNC(F設定) = False
+        CntFP.mcntFPstrL_NAME(F設定) = "F5 "
+        CntFP.mcntFPstrB_NAME(F設定) = "設定"
+        CntFP.mcntFPcolBColor(F設定) = System.Drawing.Color.LightGray
+        CntFP.mcntFPcolFColor(F設定) = System.Drawing.Color.Black
 
-        ' These are saved so subFkey_Function can restore the enabled state of keys 1 to C_年月
+        ' These are saved so subFkey_Function can restore the enabled state of keys 1 to 24
         ' later.
-        For intCNT As Integer = 1 To C_年月
+        For intCNT As Integer = 1 To 24
             Fkey(intCNT) = CntFP.mcntFPintF_FUNC(intCNT)
         Next
         ' This is drawn only after all key flags, labels and colours are set.
@@ -199,7 +199,7 @@ Partial Public Class mFrmSK0421
 
     Private Sub subFkey_Function()
 
-        For intCNT As Integer = 1 To C_年月
+        For intCNT As Integer = 1 To 24
             CntFP.mcntFPintF_FUNC(intCNT) = Fkey(intCNT)
         Next intCNT
         CntFP.cntsubFP_Disp(1)
@@ -260,7 +260,7 @@ Partial Public Class mFrmSK0421
 
         Dim Buf() As String
 
-        gudt項目Data(0).mintHome = C_酒級
+        gudt項目Data(0).mintHome = 14
 
         ' Split puts the item name or label at index 0. The converters read fields from index 1,
         ' so every definition line needs at least as many commas as the highest position read.
@@ -268,31 +268,31 @@ Partial Public Class mFrmSK0421
         Call sub各項目定義変換処理(Buf, 0)
 
         Buf = Split(mXml画面定義.Xml日付, ",")
-        Call sub各項目定義変換処理(Buf, 1)
+        Call sub各項目定義変換処理(Buf, C_日付)
 
         Buf = Split(mXml画面定義.Xml時間, ",")
-        Call sub各項目定義変換処理(Buf, 2)
+        Call sub各項目定義変換処理(Buf, C_時間)
 
         Buf = Split(mXml画面定義.Xml店舗, ",")
-        Call sub各項目定義変換処理(Buf, 3)
+        Call sub各項目定義変換処理(Buf, C_店舗)
 
         Buf = Split(mXml画面定義.Xml大分類, ",")
-        Call sub各項目定義変換処理(Buf, 4)
+        Call sub各項目定義変換処理(Buf, C_大分)
 
         Buf = Split(mXml画面定義.Xml分類, ",")
-        Call sub各項目定義変換処理(Buf, 5)
+        Call sub各項目定義変換処理(Buf, C_分類)
 
         Buf = Split(mXml画面定義.Xml部門, ",")
-        Call sub各項目定義変換処理(Buf, 6)
+        Call sub各項目定義変換処理(Buf, C_部門)
 
         Buf = Split(mXml画面定義.Xml仕入, ",")
-        Call sub各項目定義変換処理(Buf, 7)
+        Call sub各項目定義変換処理(Buf, C_仕入)
 
         Buf = Split(mXml画面定義.Xmlメーカー, ",")
-        Call sub各項目定義変換処理(Buf, 8)
+        Call sub各項目定義変換処理(Buf, C_メーカー)
 
         Buf = Split(mXml画面定義.Xmlクラス, ",")
-        Call sub各項目定義変換処理(Buf, 9)
+        Call sub各項目定義変換処理(Buf, C_クラス)
 
         Buf = Split(mXml画面定義.Xml商品, ",")
         Call sub各項目定義変換処理(Buf, C_商品)
@@ -304,7 +304,7 @@ Partial Public Class mFrmSK0421
         Call sub各項目定義変換処理(Buf, C_顧客)
 
         Buf = Split(mXml画面定義.Xml客層, ",")
-        Call sub各項目定義変換処理(Buf, 13)
+        Call sub各項目定義変換処理(Buf, C_客層)
 
         Buf = Split(mXml画面定義.Xml酒級, ",")
         Call sub各項目定義変換処理(Buf, C_酒級)
@@ -313,10 +313,10 @@ Partial Public Class mFrmSK0421
         Call sub各項目定義変換処理(Buf, C_レジ番号)
 
         Buf = Split(mXml画面定義.Xml棚番号, ",")
-        Call sub各項目定義変換処理(Buf, 16)
+        Call sub各項目定義変換処理(Buf, C_棚番号)
 
         Buf = Split(mXml画面定義.Xml端末番号, ",")
-        Call sub各項目定義変換処理(Buf, 17)
+        Call sub各項目定義変換処理(Buf, C_端末番号)
 
         Buf = Split(mXml画面定義.Xml区分, ",")
         Call sub各項目定義変換処理(Buf, C_区分)
@@ -325,7 +325,7 @@ Partial Public Class mFrmSK0421
         Call sub各項目定義変換処理(Buf, C_振替区分)
 
         Buf = Split(mXml画面定義.Xml伝票番号, ",")
-        Call sub各項目定義変換処理(Buf, 20)
+        Call sub各項目定義変換処理(Buf, C_伝票番号)
 
         Buf = Split(mXml画面定義.Xml特売, ",")
         Call sub各項目定義変換処理(Buf, C_特売)
@@ -390,29 +390,27 @@ Partial Public Class mFrmSK0421
         gudt帳票ヘッダー項目Data(intI).mstrHeaderNm7 = strData(7)
         gudt帳票ヘッダー項目Data(intI).mstrHeaderNm8 = strData(8)
         gudt帳票ヘッダー項目Data(intI).mstrHeaderNm9 = strData(9)
-        ' The C_ constants act as field positions in the same order as the literal ones. Changing
-        ' a constant's value shifts which CSV field is read.
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm10 = strData(C_商品)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm11 = strData(C_担当)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm12 = strData(C_顧客)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm10 = strData(10)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm11 = strData(11)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm12 = strData(12)
         gudt帳票ヘッダー項目Data(intI).mstrHeaderNm13 = strData(13)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm14 = strData(C_酒級)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm15 = strData(C_レジ番号)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm14 = strData(14)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm15 = strData(15)
         gudt帳票ヘッダー項目Data(intI).mstrHeaderNm16 = strData(16)
         gudt帳票ヘッダー項目Data(intI).mstrHeaderNm17 = strData(17)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm18 = strData(C_区分)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm19 = strData(C_振替区分)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm18 = strData(18)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm19 = strData(19)
         gudt帳票ヘッダー項目Data(intI).mstrHeaderNm20 = strData(20)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm21 = strData(C_特売)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm22 = strData(C_委託)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm23 = strData(C_移動先店舗)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm24 = strData(C_年月)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm25 = strData(C_伝票日付)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm26 = strData(C_入荷日付)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm27 = strData(C_発注日付)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm28 = strData(C_ダミー1)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm29 = strData(C_ダミー2)
-        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm30 = strData(C_ダミー3)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm21 = strData(21)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm22 = strData(22)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm23 = strData(23)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm24 = strData(24)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm25 = strData(25)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm26 = strData(26)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm27 = strData(27)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm28 = strData(28)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm29 = strData(29)
+        gudt帳票ヘッダー項目Data(intI).mstrHeaderNm30 = strData(30)
 
     End Sub
 
@@ -433,15 +431,15 @@ Partial Public Class mFrmSK0421
         gudtラジオボタン項目Data(intJ).mstrSumNm2 = strData(7)
         gudtラジオボタン項目Data(intJ).mstrRbnNm2 = strData(8)
         gudtラジオボタン項目Data(intJ).mintRbnFlag3 = CInt(strData(9))
-        gudtラジオボタン項目Data(intJ).mstrSumNm3 = strData(C_商品)
-        gudtラジオボタン項目Data(intJ).mstrRbnNm3 = strData(C_担当)
-        gudtラジオボタン項目Data(intJ).mintRbnFlag4 = CInt(strData(C_顧客))
+        gudtラジオボタン項目Data(intJ).mstrSumNm3 = strData(10)
+        gudtラジオボタン項目Data(intJ).mstrRbnNm3 = strData(11)
+        gudtラジオボタン項目Data(intJ).mintRbnFlag4 = CInt(strData(12))
         gudtラジオボタン項目Data(intJ).mstrSumNm4 = strData(13)
-        gudtラジオボタン項目Data(intJ).mstrRbnNm4 = strData(C_酒級)
-        gudtラジオボタン項目Data(intJ).mintLocationX = CInt(strData(C_レジ番号))
+        gudtラジオボタン項目Data(intJ).mstrRbnNm4 = strData(14)
+        gudtラジオボタン項目Data(intJ).mintLocationX = CInt(strData(15))
         gudtラジオボタン項目Data(intJ).mintLocationY = CInt(strData(16))
         gudtラジオボタン項目Data(intJ).mintSizeWidth = CInt(strData(17))
-        gudtラジオボタン項目Data(intJ).mintSizeHeight = CInt(strData(C_区分))
+        gudtラジオボタン項目Data(intJ).mintSizeHeight = CInt(strData(18))
 
     End Sub
 
@@ -451,7 +449,7 @@ Partial Public Class mFrmSK0421
 
         intJ = intI
 
-        ' Every field up to position C_区分 must be present, and the numeric ones must convert with
+        ' Every field up to position 18 must be present, and the numeric ones must convert with
         ' CInt or CLng.
         gudt項目Data(intJ).mstrName = strData(1)
         gudt項目Data(intJ).mintFlag = CInt(strData(2))
@@ -462,15 +460,15 @@ Partial Public Class mFrmSK0421
         gudt項目Data(intJ).mintTabStop = CInt(strData(7))
         gudt項目Data(intJ).mintHome = CInt(strData(8))
         gudt項目Data(intJ).mintOrder = CInt(strData(9))
-        gudt項目Data(intJ).mintNoteFlag = CInt(strData(C_商品))
-        gudt項目Data(intJ).mstrNoteContents = strData(C_担当)
-        gudt項目Data(intJ).mintToTxtFlag = CInt(strData(C_顧客))
+        gudt項目Data(intJ).mintNoteFlag = CInt(strData(10))
+        gudt項目Data(intJ).mstrNoteContents = strData(11)
+        gudt項目Data(intJ).mintToTxtFlag = CInt(strData(12))
         gudt項目Data(intJ).mlngInitFrom = CLng(strData(13))
-        gudt項目Data(intJ).mlngInitTo = CLng(strData(C_酒級))
-        gudt項目Data(intJ).mintNnsMaxByte = CInt(strData(C_レジ番号))
+        gudt項目Data(intJ).mlngInitTo = CLng(strData(14))
+        gudt項目Data(intJ).mintNnsMaxByte = CInt(strData(15))
         gudt項目Data(intJ).mintCopyFlag = CInt(strData(16))
         gudt項目Data(intJ).mstrMemo1 = strData(17)
-        gudt項目Data(intJ).mstrMemo2 = strData(C_区分)
+        gudt項目Data(intJ).mstrMemo2 = strData(18)
 
     End Sub
 

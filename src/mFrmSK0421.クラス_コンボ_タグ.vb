@@ -170,7 +170,7 @@ Partial Public Class mFrmSK0421
             ElseIf txtクラスFrom.Text = "" Then
 
                 '初期値に格納
-                txtクラスFrom.Text = gudt項目Data(9).mlngInitFrom
+                txtクラスFrom.Text = gudt項目Data(C_クラス).mlngInitFrom
 
                 'フォーカスをセット
                 txtクラスFrom.Focus()
@@ -235,7 +235,7 @@ Partial Public Class mFrmSK0421
             ElseIf txtクラスTo.Text = "" Then
 
                 '初期値に格納
-                txtクラスTo.Text = gudt項目Data(9).mlngInitTo
+                txtクラスTo.Text = gudt項目Data(C_クラス).mlngInitTo
 
                 'フォーカスをセット
                 txtクラスTo.Focus()
@@ -297,7 +297,7 @@ Partial Public Class mFrmSK0421
                         Handles txtクラスFrom.KeyDown
 
         ' コピーフラグ判定
-        If gudt項目Data(9).mintCopyFlag = 1 Then
+        If gudt項目Data(C_クラス).mintCopyFlag = 1 Then
 
             'From => To へコピー
             If e.KeyCode = Keys.Return Or e.KeyCode = Keys.Home Then
@@ -352,7 +352,7 @@ Partial Public Class mFrmSK0421
     ''' <remarks></remarks>
     Private Sub lblクラス_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblクラス.MouseClick
         ' Toを表示中であればFromには反応しない
-        If gudt項目Data(9).mintToTxtFlag = 1 Then
+        If gudt項目Data(C_クラス).mintToTxtFlag = 1 Then
         Else
             ' A label takes no focus, so subタグ処理 reads the Tag of whichever control is active, not
             ' of this label.
@@ -371,8 +371,8 @@ Partial Public Class mFrmSK0421
 
         ' While the list is open, the combo is widened to full width on the item's row, 6 pixels
         ' down.
-        cboクラスFrom.SetBounds(C_ComboBoxX_From, gudt項目Data(9).mintPosY + 6, C_ComboBoxWidth, 20)
-        cboクラスFrom.MaxDropDownItems = C_商品
+        cboクラスFrom.SetBounds(C_ComboBoxX_From, gudt項目Data(C_クラス).mintPosY + 6, C_ComboBoxWidth, 20)
+        cboクラスFrom.MaxDropDownItems = 10
 
     End Sub
 
@@ -384,8 +384,8 @@ Partial Public Class mFrmSK0421
     ''' <remarks></remarks>
     Private Sub cboクラスTo_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboクラスTo.DropDown
 
-        cboクラスTo.SetBounds(C_ComboBoxX_To, gudt項目Data(9).mintPosY + 6, C_ComboBoxWidth, 20)
-        cboクラスTo.MaxDropDownItems = C_商品
+        cboクラスTo.SetBounds(C_ComboBoxX_To, gudt項目Data(C_クラス).mintPosY + 6, C_ComboBoxWidth, 20)
+        cboクラスTo.MaxDropDownItems = 10
 
     End Sub
 
@@ -399,7 +399,7 @@ Partial Public Class mFrmSK0421
 
         ' After the list closes, the combo shrinks back to a 20x20 button at the _Min position on
         ' the same row.
-        cboクラスFrom.SetBounds(C_ComboBoxX_From_Min, gudt項目Data(9).mintPosY + 6, 20, 20)
+        cboクラスFrom.SetBounds(C_ComboBoxX_From_Min, gudt項目Data(C_クラス).mintPosY + 6, 20, 20)
         Me.cboクラスFrom.Refresh()
         txtクラスTo.Focus()
 
@@ -413,7 +413,7 @@ Partial Public Class mFrmSK0421
     ''' <remarks></remarks>
     Private Sub cboクラスTo_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboクラスTo.DropDownClosed
 
-        cboクラスTo.SetBounds(C_ComboBoxX_To_Min, gudt項目Data(9).mintPosY + 6, 20, 20)
+        cboクラスTo.SetBounds(C_ComboBoxX_To_Min, gudt項目Data(C_クラス).mintPosY + 6, 20, 20)
         Me.cboクラスTo.Refresh()
         txtクラスTo.Focus()
 
@@ -670,13 +670,13 @@ Partial Public Class mFrmSK0421
             Case 1
                 ' Odd tags place the From calendar and even tags the To calendar, 6 pixels below
                 ' the row of the matching item; tags 1 and 2 use item 1.
-                mclMCalenderFrom.SetBounds(C_CalendarX_From, gudt項目Data(1).mintPosY + 6, C_CalendarWidth, C_CalendarHeight)
+                mclMCalenderFrom.SetBounds(C_CalendarX_From, gudt項目Data(C_日付).mintPosY + 6, C_CalendarWidth, C_CalendarHeight)
 
                 mclMCalenderFrom.BringToFront()
 
             'TO
             Case 2
-                mclMCalenderTo.SetBounds(C_CalendarX_To, gudt項目Data(1).mintPosY + 6, C_CalendarWidth, C_CalendarHeight)
+                mclMCalenderTo.SetBounds(C_CalendarX_To, gudt項目Data(C_日付).mintPosY + 6, C_CalendarWidth, C_CalendarHeight)
 
                 mclMCalenderTo.BringToFront()
 
@@ -738,35 +738,35 @@ Partial Public Class mFrmSK0421
                 ' Each From/To tag pair maps to one index in gudt項目Data; for example, tag 17 or 18
                 ' becomes 9, the index the class handlers use. Tags not listed, such as 3 or 25,
                 ' are used unchanged as the index.
-                lngTMP = 1
+                lngTMP = C_日付
 
-            'レジ担当者/レジ
+            '店舗
             Case 5, 6
-                lngTMP = 3
+                lngTMP = C_店舗
 
             '大分類
             Case 7, 8
-                lngTMP = 4
+                lngTMP = C_大分
 
             '分類
             Case 9, 10
-                lngTMP = 5
+                lngTMP = C_分類
 
             '部門
             Case 11, 12
-                lngTMP = 6
+                lngTMP = C_部門
 
             '仕入先
             Case 13, 14
-                lngTMP = 7
+                lngTMP = C_仕入
 
             'メーカー
             Case 15, 16
-                lngTMP = 8
+                lngTMP = C_メーカー
 
             'クラス
             Case 17, 18
-                lngTMP = 9
+                lngTMP = C_クラス
 
             '商品　
             Case 19, 20

@@ -21,23 +21,23 @@ Partial Public Class mFrmSK0421
         ' leaves lblMemo1 unchanged.
         Select Case intTag
             Case 1, 2
-                lblMemo1.Text = gudt項目Data(1).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_日付).mstrMemo1
             Case 3, 4
-                lblMemo1.Text = gudt項目Data(2).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_時間).mstrMemo1
             Case 5, 6
-                lblMemo1.Text = gudt項目Data(3).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_店舗).mstrMemo1
             Case 7, 8
-                lblMemo1.Text = gudt項目Data(4).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_大分).mstrMemo1
             Case 9, 10
-                lblMemo1.Text = gudt項目Data(5).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_分類).mstrMemo1
             Case 11, 12
-                lblMemo1.Text = gudt項目Data(6).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_部門).mstrMemo1
             Case 13, 14
-                lblMemo1.Text = gudt項目Data(7).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_仕入).mstrMemo1
             Case 15, 16
-                lblMemo1.Text = gudt項目Data(8).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_メーカー).mstrMemo1
             Case 17, 18
-                lblMemo1.Text = gudt項目Data(9).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_クラス).mstrMemo1
             Case 19, 20
                 lblMemo1.Text = gudt項目Data(C_商品).mstrMemo1
             Case 21, 22
@@ -45,21 +45,21 @@ Partial Public Class mFrmSK0421
             Case 23, 24
                 lblMemo1.Text = gudt項目Data(C_顧客).mstrMemo1
             Case 25, 26
-                lblMemo1.Text = gudt項目Data(13).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_客層).mstrMemo1
             Case 27, 28
                 lblMemo1.Text = gudt項目Data(C_酒級).mstrMemo1
             Case 29, 30
                 lblMemo1.Text = gudt項目Data(C_レジ番号).mstrMemo1
             Case 31, 32
-                lblMemo1.Text = gudt項目Data(16).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_棚番号).mstrMemo1
             Case 33, 34
-                lblMemo1.Text = gudt項目Data(17).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_端末番号).mstrMemo1
             Case 35, 36
                 lblMemo1.Text = gudt項目Data(C_区分).mstrMemo1
             Case 37, 38
                 lblMemo1.Text = gudt項目Data(C_振替区分).mstrMemo1
             Case 39, 40
-                lblMemo1.Text = gudt項目Data(20).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_伝票番号).mstrMemo1
             Case 41, 42
                 lblMemo1.Text = gudt項目Data(C_特売).mstrMemo1
             Case 43, 44
@@ -319,7 +319,7 @@ Partial Public Class mFrmSK0421
         ' Opening the list widens the combo to its full width at the item's row, 6 pixels below
         ' its stored Y position.
         cboメーカーFrom.SetBounds(C_ComboBoxX_From, gudt項目Data(C_メーカー).mintPosY + 6, C_ComboBoxWidth, 20)
-        cboメーカーFrom.MaxDropDownItems = C_商品
+        cboメーカーFrom.MaxDropDownItems = 10
     End Sub
 #Region "ドロップダウン：メーカーTo"
     '******************************************************************************
@@ -329,7 +329,7 @@ Partial Public Class mFrmSK0421
 #End Region
     Private Sub cboメーカーTo_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboメーカーTo.DropDown
         cboメーカーTo.SetBounds(C_ComboBoxX_To, gudt項目Data(C_メーカー).mintPosY + 6, C_ComboBoxWidth, 20)
-        cboメーカーTo.MaxDropDownItems = C_商品
+        cboメーカーTo.MaxDropDownItems = 10
     End Sub
 #Region "ドロップダウンクローズ：メーカーFrom"
     '******************************************************************************
@@ -645,7 +645,7 @@ Partial Public Class mFrmSK0421
 #End Region
     Private Sub cboレジ番号From_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboレジ番号From.DropDown
         cboレジ番号From.SetBounds(C_ComboBoxX_From, gudt項目Data(C_レジ番号).mintPosY + 6, C_ComboBoxWidth, 20)
-        cboレジ番号From.MaxDropDownItems = C_商品
+        cboレジ番号From.MaxDropDownItems = 10
     End Sub
 #Region "ドロップダウン：レジ番号To"
     '******************************************************************************
@@ -655,7 +655,7 @@ Partial Public Class mFrmSK0421
 #End Region
     Private Sub cboレジ番号To_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboレジ番号To.DropDown
         cboレジ番号To.SetBounds(C_ComboBoxX_To, gudt項目Data(C_レジ番号).mintPosY + 6, C_ComboBoxWidth, 20)
-        cboレジ番号To.MaxDropDownItems = C_商品
+        cboレジ番号To.MaxDropDownItems = 10
     End Sub
 #Region "ドロップダウンクローズ：レジ番号From"
     '******************************************************************************
@@ -926,6 +926,6 @@ Partial Public Class mFrmSK0421
         ' The supplier list widens the same way as the other combos, 6 pixels below the item's Y
         ' position.
         cbo仕入From.SetBounds(C_ComboBoxX_From, gudt項目Data(C_仕入).mintPosY + 6, C_ComboBoxWidth, 20)
-        cbo仕入From.MaxDropDownItems = C_商品
+        cbo仕入From.MaxDropDownItems = 10
     End Sub
 End Class

@@ -26,9 +26,8 @@ Partial Public Class mFrmSK0421
     Private Sub cbo仕入To_DropDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbo仕入To.DropDown
         ' Widens the To combo to 200 at X 608 before its list opens, so supplier names can be
         ' read. The Y position follows item 7's row, plus 6.
-        cbo仕入To.SetBounds(C_ComboBoxX_To, gudt項目Data(7).mintPosY + 6, C_ComboBoxWidth, 20)
-        ' This reuses the value of C_商品, 10, as the number of visible list rows.
-        cbo仕入To.MaxDropDownItems = C_商品
+        cbo仕入To.SetBounds(C_ComboBoxX_To, gudt項目Data(C_仕入).mintPosY + 6, C_ComboBoxWidth, 20)
+        cbo仕入To.MaxDropDownItems = 10
     End Sub
 
     '************************************************************************************************
@@ -40,7 +39,7 @@ Partial Public Class mFrmSK0421
     Private Sub cbo仕入From_DropDownClosed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbo仕入From.DropDownClosed
         ' Shrinks the From combo back to its 20-wide button at C_ComboBoxX_From_Min once the list
         ' closes.
-        cbo仕入From.SetBounds(C_ComboBoxX_From_Min, gudt項目Data(7).mintPosY + 6, 20, 20)
+        cbo仕入From.SetBounds(C_ComboBoxX_From_Min, gudt項目Data(C_仕入).mintPosY + 6, 20, 20)
         cbo仕入From.Refresh()
         Me.txt仕入To.Focus()
     End Sub
@@ -53,7 +52,7 @@ Partial Public Class mFrmSK0421
     '************************************************************************************************
     Private Sub cbo仕入To_DropDownClosed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbo仕入To.DropDownClosed
         ' Shrinks the To combo back to its button at C_ComboBoxX_To_Min.
-        cbo仕入To.SetBounds(C_ComboBoxX_To_Min, gudt項目Data(7).mintPosY + 6, 20, 20)
+        cbo仕入To.SetBounds(C_ComboBoxX_To_Min, gudt項目Data(C_仕入).mintPosY + 6, 20, 20)
         cbo仕入To.Refresh()
         Me.txt仕入To.Focus()
     End Sub
@@ -306,7 +305,7 @@ Partial Public Class mFrmSK0421
             If txt伝票番号From.Text = Nothing Then
                 ' An empty slip-number From takes item 20's initial From value and keeps focus
                 ' there.
-                txt伝票番号From.Text = CStr(gudt項目Data(20).mlngInitFrom)
+                txt伝票番号From.Text = CStr(gudt項目Data(C_伝票番号).mlngInitFrom)
                 txt伝票番号From.Focus()
                 mblnERR_On = True
             End If
@@ -341,7 +340,7 @@ Partial Public Class mFrmSK0421
             If txt伝票番号To.Text = Nothing Then
                 ' An empty slip-number To takes item 20's initial To value and is compared in the
                 ' same pass.
-                txt伝票番号To.Text = CStr(gudt項目Data(20).mlngInitTo)
+                txt伝票番号To.Text = CStr(gudt項目Data(C_伝票番号).mlngInitTo)
                 txt伝票番号To.Focus()
                 mblnERR_On = True
             End If
@@ -383,7 +382,7 @@ Partial Public Class mFrmSK0421
     '************************************************************************************************
     Private Sub txt伝票番号From_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt伝票番号From.KeyDown
         'コピーフラグがＯＮならば（初期値ロジックを見る）
-        If gudt項目Data(20).mintCopyFlag = 1 Then
+        If gudt項目Data(C_伝票番号).mintCopyFlag = 1 Then
             'コピー
             If e.KeyCode = Keys.Return Then
                 If txt伝票番号From.Text <> Nothing Then
@@ -615,7 +614,7 @@ Partial Public Class mFrmSK0421
         End If
 
         'コピーフラグがＯＮならば（初期値ロジックを見る）
-        If gudt項目Data(1).mintCopyFlag = 1 Then
+        If gudt項目Data(C_日付).mintCopyFlag = 1 Then
             'コピー
             If IsDate(txt日付From.Text) Then
                 ' This copy follows item 1's copy flag. It runs whether or not the checks ran, and
@@ -709,7 +708,7 @@ Partial Public Class mFrmSK0421
     '************************************************************************************************
     Private Sub txt日付From_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt日付From.KeyDown
         'コピーフラグがＯＮならば（初期値ロジックを見る）
-        If gudt項目Data(1).mintCopyFlag = 1 Then
+        If gudt項目Data(C_日付).mintCopyFlag = 1 Then
             'コピー
             If e.KeyCode = Keys.Return Then
                 If txt日付From.Text <> Nothing Then
@@ -731,7 +730,7 @@ Partial Public Class mFrmSK0421
     '************************************************************************************************
     Private Sub lbl日付_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl日付.MouseClick
         ' When item 1's mintToTxtFlag is 1, the label click is ignored.
-        If gudt項目Data(1).mintToTxtFlag = 1 Then
+        If gudt項目Data(C_日付).mintToTxtFlag = 1 Then
             Exit Sub
         End If
 
@@ -780,7 +779,7 @@ Partial Public Class mFrmSK0421
 				'入力が無かったら、初期値をセットする
 				If Me.txt分類From.Text = Nothing Then
 					' An empty category From takes item 5's initial From value and keeps focus.
-					Me.txt分類From.Text = CStr(gudt項目Data(5).mlngInitFrom)
+					Me.txt分類From.Text = CStr(gudt項目Data(C_分類).mlngInitFrom)
 					Me.txt分類From.Focus()
 					mblnERR_On = True
 				Else

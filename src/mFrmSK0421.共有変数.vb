@@ -49,7 +49,7 @@ Partial Public Class mFrmSK0421
 #Region " プログラム内共有変数 (続き) "
     ' const値定義
     ' 各コマンドボタン
-    Dim Fkey(C_伝票日付 - 1) As Boolean
+    Dim Fkey(24) As Boolean
 
     ' 選択された項目Controlを保持 初期値は起動時の初項目に設定（マウスクリック対応）
     Private mconCONTROL As Control = New Control()

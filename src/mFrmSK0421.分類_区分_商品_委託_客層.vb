@@ -41,7 +41,7 @@ Partial Public Class mFrmSK0421
                     ' An empty To is filled with the configured initial value, and focus is sent
                     ' back. mblnERR_On then sets the cancel flag, so the field focus left for
                     ' skips its checks.
-                    txt分類To.Text = gudt項目Data(5).mlngInitTo
+                    txt分類To.Text = gudt項目Data(C_分類).mlngInitTo
                     txt分類To.Focus()
                     mblnERR_On = True
                 Else
@@ -86,7 +86,7 @@ Partial Public Class mFrmSK0421
 
         ' Enter or Home copies From into To only when copying is configured. An empty or "0" From
         ' is not copied, so To keeps its own value.
-        If gudt項目Data(5).mintCopyFlag = 1 Then
+        If gudt項目Data(C_分類).mintCopyFlag = 1 Then
             If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Home Then
                 If txt分類From.Text = Nothing OrElse txt分類From.Text = "0" Then
                     Exit Sub
@@ -107,7 +107,7 @@ Partial Public Class mFrmSK0421
     Private Sub lbl分類_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl分類.MouseClick
         ' When mintToTxtFlag is 1, clicking the label does nothing. Double-clicking either box
         ' still calls subタグ処理.
-        If gudt項目Data(5).mintToTxtFlag = 1 Then
+        If gudt項目Data(C_分類).mintToTxtFlag = 1 Then
             Exit Sub
         Else
             subタグ処理()
@@ -116,25 +116,23 @@ Partial Public Class mFrmSK0421
 
     Private Sub cbo分類From_DropDown(ByVal sender As Object, ByVal e As EventArgs) Handles cbo分類From.DropDown
         ' On opening, the combo is widened to C_ComboBoxWidth at the label's row (mintPosY + 6).
-        cbo分類From.SetBounds(C_ComboBoxX_From, (gudt項目Data(5).mintPosY + 6), C_ComboBoxWidth, 20)
-        ' C_商品 is also an index into gudt項目Data. Here its value 10 is used as the visible row
-        ' count, so changing that index also changes the list height.
-        cbo分類From.MaxDropDownItems = C_商品
+        cbo分類From.SetBounds(C_ComboBoxX_From, (gudt項目Data(C_分類).mintPosY + 6), C_ComboBoxWidth, 20)
+        cbo分類From.MaxDropDownItems = 10
     End Sub
     Private Sub cbo分類To_DropDown(ByVal sender As Object, ByVal e As EventArgs) Handles cbo分類To.DropDown
-        cbo分類To.SetBounds(C_ComboBoxX_To, (gudt項目Data(5).mintPosY + 6), C_ComboBoxWidth, 20)
-        cbo分類To.MaxDropDownItems = C_商品
+        cbo分類To.SetBounds(C_ComboBoxX_To, (gudt項目Data(C_分類).mintPosY + 6), C_ComboBoxWidth, 20)
+        cbo分類To.MaxDropDownItems = 10
     End Sub
 
     Private Sub cbo分類From_DropDownClosed(ByVal sender As Object, ByVal e As EventArgs) Handles cbo分類From.DropDownClosed
         ' On closing, the combo shrinks back to a 20-pixel button at the _Min position.
-        cbo分類From.SetBounds(C_ComboBoxX_From_Min, (gudt項目Data(5).mintPosY + 6), 20, 20)
+        cbo分類From.SetBounds(C_ComboBoxX_From_Min, (gudt項目Data(C_分類).mintPosY + 6), 20, 20)
         cbo分類From.Refresh()
         ' Both close handlers move focus to txt分類To, even when the From list was used.
         txt分類To.Focus()
     End Sub
     Private Sub cbo分類To_DropDownClosed(ByVal sender As Object, ByVal e As EventArgs) Handles cbo分類To.DropDownClosed
-        cbo分類To.SetBounds(C_ComboBoxX_To_Min, (gudt項目Data(5).mintPosY + 6), 20, 20)
+        cbo分類To.SetBounds(C_ComboBoxX_To_Min, (gudt項目Data(C_分類).mintPosY + 6), 20, 20)
         cbo分類To.Refresh()
         txt分類To.Focus()
     End Sub
@@ -489,7 +487,7 @@ Partial Public Class mFrmSK0421
 
         If mblnChk_Cancel = True Or txt客層From.NnsErrValue = True Then
         ElseIf txt客層From.Text = Nothing Then
-            txt客層From.Text = gudt項目Data(13).mlngInitFrom
+            txt客層From.Text = gudt項目Data(C_客層).mlngInitFrom
             txt客層From.Focus()
             mblnERR_On = True
         End If
@@ -507,7 +505,7 @@ Partial Public Class mFrmSK0421
         If mblnChk_Cancel = True Or txt客層To.NnsErrValue = True Then
         Else
             If txt客層To.Text = Nothing Then
-                txt客層To.Text = gudt項目Data(13).mlngInitTo
+                txt客層To.Text = gudt項目Data(C_客層).mlngInitTo
                 txt客層To.Focus()
                 mblnERR_On = True
             End If
@@ -537,7 +535,7 @@ Partial Public Class mFrmSK0421
     End Sub
     Private Sub txt客層From_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt客層From.KeyDown
 
-        If gudt項目Data(13).mintCopyFlag = 1 Then
+        If gudt項目Data(C_客層).mintCopyFlag = 1 Then
             If e.KeyCode = Keys.Enter Then
                 If txt客層From.Text = Nothing OrElse txt客層From.Text = "0" Then
                     Exit Sub

@@ -41,20 +41,20 @@ Partial Public Class mFrmSK0421
 
         ' Statuses 0, 1 and 2 have their own messages; any other value shows message 20.
         If intStatus = 0 Then
-            If gobjCommDB.FncGET_MSG(C_ダミー2, C_ダミー2) Then
+            If gobjCommDB.FncGET_MSG(29, 29) Then
                 CntFP.mcntFPstrMsg = gobjCommDB.mstrMsg_1
             End If
 
             CntFP.cntsubFP_Disp(5)
         ElseIf intStatus = 1 Then
-            If gobjCommDB.FncGET_MSG(C_特売, C_特売) Then
+            If gobjCommDB.FncGET_MSG(21, 21) Then
                 CntFP.mcntFPstrMsg = gobjCommDB.mstrMsg_1
             End If
 
             CntFP.cntsubFP_Disp(5)
 
         ElseIf intStatus = 2 Then
-            If gobjCommDB.FncGET_MSG(C_移動先店舗, C_移動先店舗) Then
+            If gobjCommDB.FncGET_MSG(23, 23) Then
                 CntFP.mcntFPstrMsg = gobjCommDB.mstrMsg_1
             End If
 
@@ -128,22 +128,22 @@ Partial Public Class mFrmSK0421
             gpara取得M(5).blnGetFlag = True '部門
             gpara取得M(8).blnGetFlag = True '場所
             gpara取得M(9).blnGetFlag = True
-            gpara取得M(C_商品).blnGetFlag = True '商品
-            gpara取得M(C_レジ番号).blnGetFlag = True 'ﾚｼﾞ番号
+            gpara取得M(10).blnGetFlag = True '商品
+            gpara取得M(15).blnGetFlag = True 'ﾚｼﾞ番号
             gpara取得M(16).blnGetFlag = True '伝票番号
             gpara取得M(17).blnGetFlag = True '行
             gpara取得M(20).blnGetFlag = True '数量
-            gpara取得M(C_特売).blnGetFlag = True '特売
-            gpara取得M(C_移動先店舗).blnGetFlag = True '移動先店舗
+            gpara取得M(21).blnGetFlag = True '特売
+            gpara取得M(23).blnGetFlag = True '移動先店舗
             gpara取得M(42).blnGetFlag = True '原単価
             gpara取得M(43).blnGetFlag = True '原価金額
             gpara取得M(44).blnGetFlag = True '売単価
             gpara取得M(45).blnGetFlag = True '売価金額            
             '----- ADD 2019/02/25 -----------------------↓
-            gpara取得M(C_伝票日付).blnGetFlag = True '伝票日付
+            gpara取得M(25).blnGetFlag = True '伝票日付
             '----- ADD 2019/02/25 -----------------------↑
-            gpara取得M(C_発注日付).blnGetFlag = True '発注日付
-            gpara取得M(C_仕入_T).blnGetFlag = True '仕入_T
+            gpara取得M(27).blnGetFlag = True '発注日付
+            gpara取得M(36).blnGetFlag = True '仕入_T
             gpara取得M(46).blnGetFlag = True 'セット数
             gpara取得M(47).blnGetFlag = True '数量合計
 
@@ -181,7 +181,7 @@ Partial Public Class mFrmSK0421
         ElseIf mdecRec_Cnt_M = 0 Then
             ' On zero rows the message is shown, focus goes back to the input box and the function
             ' returns False.
-            If gobjCommDB.FncGET_MSG(C_レジ番号, C_レジ番号) Then
+            If gobjCommDB.FncGET_MSG(15, 15) Then
                 MsgBox(gobjCommDB.mstrMsg_1)
             End If
             mTxtBox.Focus()
@@ -225,22 +225,22 @@ Partial Public Class mFrmSK0421
     Private Sub subChangeState(ByVal mode As Integer)
         ' Mode 0 turns key 3 off; any other mode turns it on.
         If mode = 0 Then
-            Fkey(3) = False
+            Fkey(F中止) = False
         Else
-            Fkey(3) = True
+            Fkey(F中止) = True
         End If
         ' Keys 5 to 8 are on only while mbln有効(0) is False.
         If mbln有効(0) = False Then
-            Fkey(5) = True
-            Fkey(6) = True
-            Fkey(7) = True
-            Fkey(8) = True
+            Fkey(F印刷) = True
+            Fkey(F即印刷) = True
+            Fkey(FＰＤＦ) = True
+            Fkey(FＣＳＶ) = True
             '----- ADD 2020/01/16 -----------------------↓
         Else
-            Fkey(5) = False
-            Fkey(6) = False
-            Fkey(7) = False
-            Fkey(8) = False
+            Fkey(F印刷) = False
+            Fkey(F即印刷) = False
+            Fkey(FＰＤＦ) = False
+            Fkey(FＣＳＶ) = False
             '----- ADD 2020/01/16 -----------------------↑
         End If
         ' Applies the key states set above.
@@ -326,7 +326,7 @@ Partial Public Class mFrmSK0421
         Dim strFileNAME As String
         Dim intStatus As Integer
 
-        If gobjCommDB.FncGET_MSG(C_入荷日付, C_入荷日付) Then
+        If gobjCommDB.FncGET_MSG(26, 26) Then
             CntFP.mcntFPstrMsg = gobjCommDB.mstrMsg_1
         End If
 
@@ -360,7 +360,7 @@ Partial Public Class mFrmSK0421
 
             If fncCSV_Write_Item() = False Then Exit Sub
 
-            If gobjCommDB.FncGET_MSG(C_発注日付, C_発注日付) Then
+            If gobjCommDB.FncGET_MSG(27, 27) Then
                 CntFP.mcntFPstrMsg = gobjCommDB.mstrMsg_1
             End If
 
@@ -371,14 +371,14 @@ Partial Public Class mFrmSK0421
             gstrIniCSV_WRITE_PATHLast = gobjCommDB.mstrCSV_Write_Path
 
         ElseIf intStatus = 1 Then
-            If gobjCommDB.FncGET_MSG(C_特売, C_特売) Then
+            If gobjCommDB.FncGET_MSG(21, 21) Then
                 CntFP.mcntFPstrMsg = gobjCommDB.mstrMsg_1
             End If
 
             CntFP.cntsubFP_Disp(5)
 
         ElseIf intStatus = 2 Then
-            If gobjCommDB.FncGET_MSG(C_委託, C_委託) Then
+            If gobjCommDB.FncGET_MSG(22, 22) Then
                 CntFP.mcntFPstrMsg = gobjCommDB.mstrMsg_1
             End If
 

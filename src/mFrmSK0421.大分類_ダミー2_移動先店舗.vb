@@ -83,7 +83,7 @@ Partial Public Class mFrmSK0421
             ' error flag is set. The default is therefore shown before the user moves on.
             If Me.txt大分類To.Text = vbNullString Then
                 '未入力の場合、初期値を表示
-                Me.txt大分類To.Text = gudt項目Data(4).mlngInitTo
+                Me.txt大分類To.Text = gudt項目Data(C_大分).mlngInitTo
                 Me.txt大分類To.Focus()
                 mblnERR_On = True
             Else
@@ -146,7 +146,7 @@ Partial Public Class mFrmSK0421
 
         ' With the copy flag at 1, Enter or Home copies From into To, so a single-value range
         ' needs one entry. An empty From or "0" leaves To as it is.
-        If gudt項目Data(4).mintCopyFlag = 1 Then
+        If gudt項目Data(C_大分).mintCopyFlag = 1 Then
             'EnterもしくはHomeキーの場合
             If e.KeyCode = Keys.Return Or e.KeyCode = Keys.Home Then
                 '画面に入力された項目を内部変数へ格納
@@ -176,7 +176,7 @@ Partial Public Class mFrmSK0421
     Private Sub lbl大分類_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl大分類.MouseClick
         ' With mintToTxtFlag at 1 the label click is ignored, while double-clicking either box
         ' still calls subタグ処理.
-        If gudt項目Data(4).mintToTxtFlag = 1 Then Exit Sub
+        If gudt項目Data(C_大分).mintToTxtFlag = 1 Then Exit Sub
         Call subタグ処理()
     End Sub
 
@@ -186,10 +186,8 @@ Partial Public Class mFrmSK0421
     '''  </summary>
     '''------------------------------------------------------------------------
     Private Sub cbo大分類From_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo大分類From.DropDown
-        Me.cbo大分類From.SetBounds(C_ComboBoxX_From, gudt項目Data(4).mintPosY + 6, C_ComboBoxWidth, 20)
-        ' C_商品 (10) sets the number of visible list rows, so changing that constant also changes
-        ' the list height.
-        Me.cbo大分類From.MaxDropDownItems = C_商品
+        Me.cbo大分類From.SetBounds(C_ComboBoxX_From, gudt項目Data(C_大分).mintPosY + 6, C_ComboBoxWidth, 20)
+        Me.cbo大分類From.MaxDropDownItems = 10
     End Sub
 
     '''------------------------------------------------------------------------
@@ -198,8 +196,8 @@ Partial Public Class mFrmSK0421
     '''  </summary>
     '''------------------------------------------------------------------------
     Private Sub cbo大分類To_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo大分類To.DropDown
-        Me.cbo大分類To.SetBounds(C_ComboBoxX_To, gudt項目Data(4).mintPosY + 6, C_ComboBoxWidth, 20)
-        Me.cbo大分類To.MaxDropDownItems = C_商品
+        Me.cbo大分類To.SetBounds(C_ComboBoxX_To, gudt項目Data(C_大分).mintPosY + 6, C_ComboBoxWidth, 20)
+        Me.cbo大分類To.MaxDropDownItems = 10
     End Sub
 
     '''------------------------------------------------------------------------
@@ -208,7 +206,7 @@ Partial Public Class mFrmSK0421
     '''  </summary>
     '''------------------------------------------------------------------------
     Private Sub cbo大分類From_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo大分類From.DropDownClosed
-        Me.cbo大分類From.SetBounds(C_ComboBoxX_From_Min, gudt項目Data(4).mintPosY + 6, 20, 20)
+        Me.cbo大分類From.SetBounds(C_ComboBoxX_From_Min, gudt項目Data(C_大分).mintPosY + 6, 20, 20)
         Me.cbo大分類From.Refresh()
         ' Both the From and the To list send focus to the To box when they close.
         Me.txt大分類To.Focus()
@@ -220,7 +218,7 @@ Partial Public Class mFrmSK0421
     '''  </summary>
     '''------------------------------------------------------------------------
     Private Sub cbo大分類To_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo大分類To.DropDownClosed
-        Me.cbo大分類To.SetBounds(C_ComboBoxX_To_Min, gudt項目Data(4).mintPosY + 6, 20, 20)
+        Me.cbo大分類To.SetBounds(C_ComboBoxX_To_Min, gudt項目Data(C_大分).mintPosY + 6, 20, 20)
         Me.cbo大分類To.Refresh()
         Me.txt大分類To.Focus()
     End Sub
@@ -540,7 +538,7 @@ Partial Public Class mFrmSK0421
     '''------------------------------------------------------------------------
     Private Sub cbo移動先店舗From_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo移動先店舗From.DropDown
         Me.cbo移動先店舗From.SetBounds(C_ComboBoxX_From, gudt項目Data(C_移動先店舗).mintPosY + 6, C_ComboBoxWidth, 20)
-        Me.cbo移動先店舗From.MaxDropDownItems = C_商品
+        Me.cbo移動先店舗From.MaxDropDownItems = 10
     End Sub
 
     '''------------------------------------------------------------------------
@@ -550,7 +548,7 @@ Partial Public Class mFrmSK0421
     '''------------------------------------------------------------------------
     Private Sub cbo移動先店舗To_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo移動先店舗To.DropDown
         Me.cbo移動先店舗To.SetBounds(C_ComboBoxX_To, gudt項目Data(C_移動先店舗).mintPosY + 6, C_ComboBoxWidth, 20)
-        Me.cbo移動先店舗To.MaxDropDownItems = C_商品
+        Me.cbo移動先店舗To.MaxDropDownItems = 10
     End Sub
 
     '''------------------------------------------------------------------------

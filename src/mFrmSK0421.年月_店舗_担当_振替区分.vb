@@ -56,7 +56,7 @@ Partial Public Class mFrmSK0421
                             ' The message is shown only when FncGET_MSG finds it. Otherwise
                             ' nothing is displayed and the date fields keep their old values.
                             With gobjCommDB '1 レジ番号 2 存在しません。	
-                                If .FncGET_MSG(C_レジ番号, C_レジ番号) Then MsgBox(.mstrMsg_1, MsgBoxStyle.OkOnly, "注意") Else
+                                If .FncGET_MSG(15, 15) Then MsgBox(.mstrMsg_1, MsgBoxStyle.OkOnly, "注意") Else
                             End With
 
                         End If
@@ -97,7 +97,7 @@ Partial Public Class mFrmSK0421
                         txt日付To.Text = Format(g日付管理.mintEnd年日付, "0000/00/00")
                     Else
                         With gobjCommDB '1 レジ番号 2 存在しません。	
-                            If .FncGET_MSG(C_レジ番号, C_レジ番号) Then MsgBox(.mstrMsg_1, MsgBoxStyle.OkOnly, "注意") Else
+                            If .FncGET_MSG(15, 15) Then MsgBox(.mstrMsg_1, MsgBoxStyle.OkOnly, "注意") Else
                         End With
 
                     End If
@@ -205,7 +205,7 @@ Partial Public Class mFrmSK0421
         ElseIf mblnChk_Cancel = True Or txt店舗From.NnsErrValue = True Then
         Else
             If txt店舗From.Text = vbNullString Then
-                txt店舗From.Text = gudt項目Data(3).mlngInitFrom
+                txt店舗From.Text = gudt項目Data(C_店舗).mlngInitFrom
                 txt店舗From.Focus()
                 mblnERR_On = True
             Else
@@ -222,7 +222,7 @@ Partial Public Class mFrmSK0421
 
         ' With a To field present, the register and sale lists are built only when From and To
         ' name the same store. Otherwise they are unbound.
-        If gudt項目Data(3).mintToTxtFlag = 1 Then
+        If gudt項目Data(C_店舗).mintToTxtFlag = 1 Then
             If txt店舗From.Text = txt店舗To.Text Then
                 Call subレジ番号コンボボックス生成()
                 Call sub特売名コンボボックス生成()
@@ -259,7 +259,7 @@ Partial Public Class mFrmSK0421
         ElseIf mblnChk_Cancel = True Or txt店舗To.NnsErrValue = True Then
         Else
             If txt店舗To.Text = vbNullString Then
-                txt店舗To.Text = gudt項目Data(3).mlngInitTo
+                txt店舗To.Text = gudt項目Data(C_店舗).mlngInitTo
                 txt店舗To.Focus()
                 mblnERR_On = True
             Else
@@ -315,7 +315,7 @@ Partial Public Class mFrmSK0421
     ''' </summary>
     Private Sub txt店舗From_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt店舗From.KeyDown
         '      20040228 カーソルキーでは入力されないようにする。
-        If gudt項目Data(3).mintCopyFlag = 1 Then
+        If gudt項目Data(C_店舗).mintCopyFlag = 1 Then
             If e.KeyCode = System.Windows.Forms.Keys.Return Or e.KeyCode = System.Windows.Forms.Keys.Home Then
                 If txt店舗From.Text = vbNullString Then Exit Sub
 
@@ -329,28 +329,28 @@ Partial Public Class mFrmSK0421
     End Sub
 
     Private Sub lbl店舗_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl店舗.MouseClick
-        If gudt項目Data(3).mintToTxtFlag = 1 Then Exit Sub
+        If gudt項目Data(C_店舗).mintToTxtFlag = 1 Then Exit Sub
         Call subタグ処理()
     End Sub
 
     Private Sub cbo店舗From_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo店舗From.DropDown
         ' The combo is widened while its list is open and shrunk back to 20 by 20 when it closes.
-        Me.cbo店舗From.SetBounds(C_ComboBoxX_From, gudt項目Data(3).mintPosY + 6, C_ComboBoxWidth, 20)
-        Me.cbo店舗From.MaxDropDownItems = C_商品
+        Me.cbo店舗From.SetBounds(C_ComboBoxX_From, gudt項目Data(C_店舗).mintPosY + 6, C_ComboBoxWidth, 20)
+        Me.cbo店舗From.MaxDropDownItems = 10
     End Sub
     Private Sub cbo店舗To_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo店舗To.DropDown
-        Me.cbo店舗To.SetBounds(C_ComboBoxX_To, gudt項目Data(3).mintPosY + 6, C_ComboBoxWidth, 20)
-        Me.cbo店舗To.MaxDropDownItems = C_商品
+        Me.cbo店舗To.SetBounds(C_ComboBoxX_To, gudt項目Data(C_店舗).mintPosY + 6, C_ComboBoxWidth, 20)
+        Me.cbo店舗To.MaxDropDownItems = 10
     End Sub
     Private Sub cbo店舗From_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo店舗From.DropDownClosed
-        Me.cbo店舗From.SetBounds(C_ComboBoxX_From_Min, gudt項目Data(3).mintPosY + 6, 20, 20)
+        Me.cbo店舗From.SetBounds(C_ComboBoxX_From_Min, gudt項目Data(C_店舗).mintPosY + 6, 20, 20)
         Me.cbo店舗From.Refresh()
         ' Closing either store list moves the focus to the To text field.
         Me.txt店舗To.Focus()
     End Sub
 
     Private Sub cbo店舗To_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo店舗To.DropDownClosed
-        Me.cbo店舗To.SetBounds(C_ComboBoxX_To_Min, gudt項目Data(3).mintPosY + 6, 20, 20)
+        Me.cbo店舗To.SetBounds(C_ComboBoxX_To_Min, gudt項目Data(C_店舗).mintPosY + 6, 20, 20)
         Me.cbo店舗To.Refresh()
         Me.txt店舗To.Focus()
     End Sub
@@ -514,12 +514,12 @@ Partial Public Class mFrmSK0421
 
     Private Sub cbo担当From_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo担当From.DropDown
         Me.cbo担当From.SetBounds(C_ComboBoxX_From, gudt項目Data(C_担当).mintPosY + 6, C_ComboBoxWidth, 20)
-        Me.cbo担当From.MaxDropDownItems = C_商品             '商品
+        Me.cbo担当From.MaxDropDownItems = 10
     End Sub
 
     Private Sub cbo担当To_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo担当To.DropDown
         Me.cbo担当To.SetBounds(C_ComboBoxX_To, gudt項目Data(C_担当).mintPosY + 6, C_ComboBoxWidth, 20)
-        Me.cbo担当To.MaxDropDownItems = C_商品             '商品
+        Me.cbo担当To.MaxDropDownItems = 10
     End Sub
 
     Private Sub cbo担当From_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo担当From.DropDownClosed

@@ -38,7 +38,7 @@ Partial Public Class mFrmSK0421
 
 SKIP:
         '日付連続転記
-        If gudt項目Data(2).mintCopyFlag = 1 Then
+        If gudt項目Data(C_時間).mintCopyFlag = 1 Then
             ' This copy runs even when the checks above were skipped, but only for text that
             ' parses as a date or time.
             If IsDate(txt時間From.Text) = True Then
@@ -116,7 +116,7 @@ SKIP:
     ''' Enter copies the start time into the end field, only when item 2's copy flag is 1.
     ''' </summary>
     Private Sub txt時間From_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt時間From.KeyDown
-        If gudt項目Data(2).mintCopyFlag = 1 Then
+        If gudt項目Data(C_時間).mintCopyFlag = 1 Then
             If e.KeyCode = Keys.Enter Then
                 With Me.txt時間From
                     If .Text = vbNullString Then
@@ -147,7 +147,7 @@ SKIP:
             'NULLﾁｪｯｸ
             If .Text = vbNullString Then
                 ' The default start comes from item 16's initial From value.
-                .Text = CStr(gudt項目Data(16).mlngInitFrom)
+                .Text = CStr(gudt項目Data(C_棚番号).mlngInitFrom)
                 .Focus()
                 mblnERR_On = True
             End If
@@ -175,7 +175,7 @@ SKIP:
             'NULLﾁｪｯｸ
             If .Text = vbNullString Then
                 ' The default end comes from item 16's initial To value.
-                .Text = CStr(gudt項目Data(16).mlngInitTo)
+                .Text = CStr(gudt項目Data(C_棚番号).mlngInitTo)
                 .Focus()
                 mblnERR_On = True
             End If
@@ -217,7 +217,7 @@ SKIP:
     End Sub
 
     Private Sub txt棚番号From_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt棚番号From.KeyDown
-        If gudt項目Data(16).mintCopyFlag = 1 Then
+        If gudt項目Data(C_棚番号).mintCopyFlag = 1 Then
             If e.KeyCode = Keys.Enter Then
                 With Me.txt棚番号From
                     If .Text = vbNullString Then

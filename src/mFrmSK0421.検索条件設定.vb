@@ -17,269 +17,269 @@ Partial Public Class mFrmSK0421
         '戻り値　：なし
         '***********************************
         '日付
-        If gudt項目Data(1).mintFlag = 1 Then
+        If gudt項目Data(C_日付).mintFlag = 1 Then
 
             ' Every active field follows one pattern. When mintToTxtFlag is 1, From and To form a
             ' range. Otherwise the From value is copied into both bounds, so the field matches
             ' exactly one value. A field whose mintFlag is not 1 is not touched here, so its
             ' entries keep whatever values they already held.
-            If gudt項目Data(1).mintToTxtFlag = 1 Then
-                gPara基本(1).blnWhereFlag = True
+            If gudt項目Data(C_日付).mintToTxtFlag = 1 Then
+                gPara基本(C_日付).blnWhereFlag = True
                 ' Removing the slashes turns a "yyyy/MM/dd" entry into the digit string
                 ' "yyyyMMdd". That string orders like the date only when month and day are
                 ' zero-padded.
-                gPara基本(1).lngFrom = Replace(txt日付From.Text, "/", "")
-                gPara基本(1).lngTo = Replace(txt日付To.Text, "/", "")
-                gPara基本合計(1).blnWhereFlag = True
-                gPara基本合計(1).lngFrom = Replace(txt日付From.Text, "/", "")
-                gPara基本合計(1).lngTo = Replace(txt日付To.Text, "/", "")
-                gPara基本明細(1).blnWhereFlag = True
-                gPara基本明細(1).lngFrom = Replace(txt日付From.Text, "/", "")
-                gPara基本明細(1).lngTo = Replace(txt日付To.Text, "/", "")
+                gPara基本(C_日付).lngFrom = Replace(txt日付From.Text, "/", "")
+                gPara基本(C_日付).lngTo = Replace(txt日付To.Text, "/", "")
+                gPara基本合計(C_日付).blnWhereFlag = True
+                gPara基本合計(C_日付).lngFrom = Replace(txt日付From.Text, "/", "")
+                gPara基本合計(C_日付).lngTo = Replace(txt日付To.Text, "/", "")
+                gPara基本明細(C_日付).blnWhereFlag = True
+                gPara基本明細(C_日付).lngFrom = Replace(txt日付From.Text, "/", "")
+                gPara基本明細(C_日付).lngTo = Replace(txt日付To.Text, "/", "")
             Else
-                gPara基本(1).blnWhereFlag = True
-                gPara基本(1).lngFrom = Replace(txt日付From.Text, "/", "")
-                gPara基本(1).lngTo = Replace(txt日付From.Text, "/", "")
-                gPara基本合計(1).blnWhereFlag = True
-                gPara基本合計(1).lngFrom = Replace(txt日付From.Text, "/", "")
-                gPara基本合計(1).lngTo = Replace(txt日付From.Text, "/", "")
-                gPara基本明細(1).blnWhereFlag = True
-                gPara基本明細(1).lngFrom = Replace(txt日付From.Text, "/", "")
-                gPara基本明細(1).lngTo = Replace(txt日付From.Text, "/", "")
+                gPara基本(C_日付).blnWhereFlag = True
+                gPara基本(C_日付).lngFrom = Replace(txt日付From.Text, "/", "")
+                gPara基本(C_日付).lngTo = Replace(txt日付From.Text, "/", "")
+                gPara基本合計(C_日付).blnWhereFlag = True
+                gPara基本合計(C_日付).lngFrom = Replace(txt日付From.Text, "/", "")
+                gPara基本合計(C_日付).lngTo = Replace(txt日付From.Text, "/", "")
+                gPara基本明細(C_日付).blnWhereFlag = True
+                gPara基本明細(C_日付).lngFrom = Replace(txt日付From.Text, "/", "")
+                gPara基本明細(C_日付).lngTo = Replace(txt日付From.Text, "/", "")
             End If
 
         End If
 
         '時間
-        If gudt項目Data(2).mintFlag = 1 Then
+        If gudt項目Data(C_時間).mintFlag = 1 Then
 
             ' Same range or single-value split as the date, and the filter is always on in all
             ' three sets.
-            If gudt項目Data(2).mintToTxtFlag = 1 Then
-                gPara基本(2).blnWhereFlag = True
+            If gudt項目Data(C_時間).mintToTxtFlag = 1 Then
+                gPara基本(C_時間).blnWhereFlag = True
                 ' Removing the colon turns "12:30" into "1230", so times compare as HHmm numbers.
-                gPara基本(2).lngFrom = Replace(txt時間From.Text, ":", "")
-                gPara基本(2).lngTo = Replace(txt時間To.Text, ":", "")
-                gPara基本合計(2).blnWhereFlag = True
-                gPara基本合計(2).lngFrom = Replace(txt時間From.Text, ":", "")
-                gPara基本合計(2).lngTo = Replace(txt時間To.Text, ":", "")
-                gPara基本明細(2).blnWhereFlag = True
-                gPara基本明細(2).lngFrom = Replace(txt時間From.Text, ":", "")
-                gPara基本明細(2).lngTo = Replace(txt時間To.Text, ":", "")
+                gPara基本(C_時間).lngFrom = Replace(txt時間From.Text, ":", "")
+                gPara基本(C_時間).lngTo = Replace(txt時間To.Text, ":", "")
+                gPara基本合計(C_時間).blnWhereFlag = True
+                gPara基本合計(C_時間).lngFrom = Replace(txt時間From.Text, ":", "")
+                gPara基本合計(C_時間).lngTo = Replace(txt時間To.Text, ":", "")
+                gPara基本明細(C_時間).blnWhereFlag = True
+                gPara基本明細(C_時間).lngFrom = Replace(txt時間From.Text, ":", "")
+                gPara基本明細(C_時間).lngTo = Replace(txt時間To.Text, ":", "")
             Else
-                gPara基本(2).blnWhereFlag = True
-                gPara基本(2).lngFrom = Replace(txt時間From.Text, ":", "")
-                gPara基本(2).lngTo = Replace(txt時間From.Text, ":", "")
-                gPara基本合計(2).blnWhereFlag = True
-                gPara基本合計(2).lngFrom = Replace(txt時間From.Text, ":", "")
-                gPara基本合計(2).lngTo = Replace(txt時間From.Text, ":", "")
-                gPara基本明細(2).blnWhereFlag = True
-                gPara基本明細(2).lngFrom = Replace(txt時間From.Text, ":", "")
-                gPara基本明細(2).lngTo = Replace(txt時間From.Text, ":", "")
+                gPara基本(C_時間).blnWhereFlag = True
+                gPara基本(C_時間).lngFrom = Replace(txt時間From.Text, ":", "")
+                gPara基本(C_時間).lngTo = Replace(txt時間From.Text, ":", "")
+                gPara基本合計(C_時間).blnWhereFlag = True
+                gPara基本合計(C_時間).lngFrom = Replace(txt時間From.Text, ":", "")
+                gPara基本合計(C_時間).lngTo = Replace(txt時間From.Text, ":", "")
+                gPara基本明細(C_時間).blnWhereFlag = True
+                gPara基本明細(C_時間).lngFrom = Replace(txt時間From.Text, ":", "")
+                gPara基本明細(C_時間).lngTo = Replace(txt時間From.Text, ":", "")
             End If
 
         End If
 
         ' This field writes the base, total and detail sets alike.
-        If gudt項目Data(3).mintFlag = 1 Then
-            If gudt項目Data(3).mintToTxtFlag = 1 Then
+        If gudt項目Data(C_店舗).mintFlag = 1 Then
+            If gudt項目Data(C_店舗).mintToTxtFlag = 1 Then
                 ' Only the exact pair 0 and 99999 counts as the whole range, and it turns this
                 ' filter off in all three sets. Any narrower range still filters, even one that
                 ' covers every code in use. And evaluates both CLng calls, so empty or non-numeric
                 ' text in either box raises an InvalidCastException here instead of being treated
                 ' as no condition.
                 If CLng(txt移動先店舗From.Text) = 0 And CLng(txt移動先店舗To.Text) = 99999 Then
-                    gPara基本(3).blnWhereFlag = False
-                    gPara基本合計(3).blnWhereFlag = False
-                    gPara基本明細(3).blnWhereFlag = False
+                    gPara基本(C_店舗).blnWhereFlag = False
+                    gPara基本合計(C_店舗).blnWhereFlag = False
+                    gPara基本明細(C_店舗).blnWhereFlag = False
                 Else
-                    gPara基本(3).blnWhereFlag = True
-                    gPara基本合計(3).blnWhereFlag = True
-                    gPara基本明細(3).blnWhereFlag = True
+                    gPara基本(C_店舗).blnWhereFlag = True
+                    gPara基本合計(C_店舗).blnWhereFlag = True
+                    gPara基本明細(C_店舗).blnWhereFlag = True
                 End If
                 ' The bounds are stored even when the flag is off, so the entries always hold what
                 ' was typed. From and To are not swapped or compared here, so a reversed range is
                 ' passed on as entered.
-                gPara基本(3).lngFrom = CLng(txt移動先店舗From.Text)
-                gPara基本(3).lngTo = CLng(txt移動先店舗To.Text)
-                gPara基本合計(3).lngFrom = CLng(txt移動先店舗From.Text)
-                gPara基本合計(3).lngTo = CLng(txt移動先店舗To.Text)
-                gPara基本明細(3).lngFrom = CLng(txt移動先店舗From.Text)
-                gPara基本明細(3).lngTo = CLng(txt移動先店舗To.Text)
+                gPara基本(C_店舗).lngFrom = CLng(txt移動先店舗From.Text)
+                gPara基本(C_店舗).lngTo = CLng(txt移動先店舗To.Text)
+                gPara基本合計(C_店舗).lngFrom = CLng(txt移動先店舗From.Text)
+                gPara基本合計(C_店舗).lngTo = CLng(txt移動先店舗To.Text)
+                gPara基本明細(C_店舗).lngFrom = CLng(txt移動先店舗From.Text)
+                gPara基本明細(C_店舗).lngTo = CLng(txt移動先店舗To.Text)
 
             Else
                 ' In single-value mode the full-range test is skipped, so an entry of 0 filters
                 ' for code 0 rather than meaning all codes. The same holds for every field below.
-                gPara基本(3).blnWhereFlag = True
-                gPara基本(3).lngFrom = CLng(txt移動先店舗From.Text)
-                gPara基本(3).lngTo = CLng(txt移動先店舗From.Text)
-                gPara基本合計(3).blnWhereFlag = True
-                gPara基本合計(3).lngFrom = CLng(txt移動先店舗From.Text)
-                gPara基本合計(3).lngTo = CLng(txt移動先店舗From.Text)
-                gPara基本明細(3).blnWhereFlag = True
-                gPara基本明細(3).lngFrom = CLng(txt移動先店舗From.Text)
-                gPara基本明細(3).lngTo = CLng(txt移動先店舗From.Text)
+                gPara基本(C_店舗).blnWhereFlag = True
+                gPara基本(C_店舗).lngFrom = CLng(txt移動先店舗From.Text)
+                gPara基本(C_店舗).lngTo = CLng(txt移動先店舗From.Text)
+                gPara基本合計(C_店舗).blnWhereFlag = True
+                gPara基本合計(C_店舗).lngFrom = CLng(txt移動先店舗From.Text)
+                gPara基本合計(C_店舗).lngTo = CLng(txt移動先店舗From.Text)
+                gPara基本明細(C_店舗).blnWhereFlag = True
+                gPara基本明細(C_店舗).lngFrom = CLng(txt移動先店舗From.Text)
+                gPara基本明細(C_店舗).lngTo = CLng(txt移動先店舗From.Text)
 
             End If
 
         End If
         ' Only the base and detail sets change for this field. The total set's entry 4 receives
         ' neither a flag nor bounds, so the total query keeps whatever that entry already held.
-        If gudt項目Data(4).mintFlag = 1 Then
-            If gudt項目Data(4).mintToTxtFlag = 1 Then
+        If gudt項目Data(C_大分).mintFlag = 1 Then
+            If gudt項目Data(C_大分).mintToTxtFlag = 1 Then
                 ' The full range is 0 to 9999, four digits.
                 If CLng(txt大分類From.Text) = 0 And CLng(txt大分類To.Text) = 9999 Then
-                    gPara基本(4).blnWhereFlag = False
-                    gPara基本明細(4).blnWhereFlag = False
+                    gPara基本(C_大分).blnWhereFlag = False
+                    gPara基本明細(C_大分).blnWhereFlag = False
                 Else
-                    gPara基本(4).blnWhereFlag = True
-                    gPara基本明細(4).blnWhereFlag = True
+                    gPara基本(C_大分).blnWhereFlag = True
+                    gPara基本明細(C_大分).blnWhereFlag = True
                 End If
-                gPara基本(4).lngFrom = CLng(txt大分類From.Text)
-                gPara基本(4).lngTo = CLng(txt大分類To.Text)
-                gPara基本明細(4).lngFrom = CLng(txt大分類From.Text)
-                gPara基本明細(4).lngTo = CLng(txt大分類To.Text)
+                gPara基本(C_大分).lngFrom = CLng(txt大分類From.Text)
+                gPara基本(C_大分).lngTo = CLng(txt大分類To.Text)
+                gPara基本明細(C_大分).lngFrom = CLng(txt大分類From.Text)
+                gPara基本明細(C_大分).lngTo = CLng(txt大分類To.Text)
             Else
-                gPara基本(4).blnWhereFlag = True
-                gPara基本(4).lngFrom = CLng(txt大分類From.Text)
-                gPara基本(4).lngTo = CLng(txt大分類From.Text)
-                gPara基本明細(4).blnWhereFlag = True
-                gPara基本明細(4).lngFrom = CLng(txt大分類From.Text)
-                gPara基本明細(4).lngTo = CLng(txt大分類From.Text)
+                gPara基本(C_大分).blnWhereFlag = True
+                gPara基本(C_大分).lngFrom = CLng(txt大分類From.Text)
+                gPara基本(C_大分).lngTo = CLng(txt大分類From.Text)
+                gPara基本明細(C_大分).blnWhereFlag = True
+                gPara基本明細(C_大分).lngFrom = CLng(txt大分類From.Text)
+                gPara基本明細(C_大分).lngTo = CLng(txt大分類From.Text)
             End If
 
         End If
-        If gudt項目Data(5).mintFlag = 1 Then
-            If gudt項目Data(5).mintToTxtFlag = 1 Then
+        If gudt項目Data(C_分類).mintFlag = 1 Then
+            If gudt項目Data(C_分類).mintToTxtFlag = 1 Then
                 ' The full range is 0 to 9999, four digits. Base and detail sets only.
                 If CLng(txt分類From.Text) = 0 And CLng(txt分類To.Text) = 9999 Then
-                    gPara基本(5).blnWhereFlag = False
-                    gPara基本明細(5).blnWhereFlag = False
+                    gPara基本(C_分類).blnWhereFlag = False
+                    gPara基本明細(C_分類).blnWhereFlag = False
                 Else
-                    gPara基本(5).blnWhereFlag = True
-                    gPara基本明細(5).blnWhereFlag = True
+                    gPara基本(C_分類).blnWhereFlag = True
+                    gPara基本明細(C_分類).blnWhereFlag = True
                 End If
-                gPara基本(5).lngFrom = CLng(txt分類From.Text)
-                gPara基本(5).lngTo = CLng(txt分類To.Text)
-                gPara基本明細(5).lngFrom = CLng(txt分類From.Text)
-                gPara基本明細(5).lngTo = CLng(txt分類To.Text)
+                gPara基本(C_分類).lngFrom = CLng(txt分類From.Text)
+                gPara基本(C_分類).lngTo = CLng(txt分類To.Text)
+                gPara基本明細(C_分類).lngFrom = CLng(txt分類From.Text)
+                gPara基本明細(C_分類).lngTo = CLng(txt分類To.Text)
             Else
-                gPara基本(5).blnWhereFlag = True
-                gPara基本(5).lngFrom = CLng(txt分類From.Text)
-                gPara基本(5).lngTo = CLng(txt分類From.Text)
-                gPara基本明細(5).blnWhereFlag = True
-                gPara基本明細(5).lngFrom = CLng(txt分類From.Text)
-                gPara基本明細(5).lngTo = CLng(txt分類From.Text)
+                gPara基本(C_分類).blnWhereFlag = True
+                gPara基本(C_分類).lngFrom = CLng(txt分類From.Text)
+                gPara基本(C_分類).lngTo = CLng(txt分類From.Text)
+                gPara基本明細(C_分類).blnWhereFlag = True
+                gPara基本明細(C_分類).lngFrom = CLng(txt分類From.Text)
+                gPara基本明細(C_分類).lngTo = CLng(txt分類From.Text)
             End If
 
         End If
-        If gudt項目Data(6).mintFlag = 1 Then
-            If gudt項目Data(6).mintToTxtFlag = 1 Then
+        If gudt項目Data(C_部門).mintFlag = 1 Then
+            If gudt項目Data(C_部門).mintToTxtFlag = 1 Then
                 ' The full range is 0 to 9999, four digits. Base and detail sets only.
                 If CLng(txt部門From.Text) = 0 And CLng(txt部門To.Text) = 9999 Then
-                    gPara基本(6).blnWhereFlag = False
-                    gPara基本明細(6).blnWhereFlag = False
+                    gPara基本(C_部門).blnWhereFlag = False
+                    gPara基本明細(C_部門).blnWhereFlag = False
                 Else
-                    gPara基本(6).blnWhereFlag = True
-                    gPara基本明細(6).blnWhereFlag = True
+                    gPara基本(C_部門).blnWhereFlag = True
+                    gPara基本明細(C_部門).blnWhereFlag = True
                 End If
-                gPara基本(6).lngFrom = CLng(txt部門From.Text)
-                gPara基本(6).lngTo = CLng(txt部門To.Text)
-                gPara基本明細(6).lngFrom = CLng(txt部門From.Text)
-                gPara基本明細(6).lngTo = CLng(txt部門To.Text)
+                gPara基本(C_部門).lngFrom = CLng(txt部門From.Text)
+                gPara基本(C_部門).lngTo = CLng(txt部門To.Text)
+                gPara基本明細(C_部門).lngFrom = CLng(txt部門From.Text)
+                gPara基本明細(C_部門).lngTo = CLng(txt部門To.Text)
             Else
-                gPara基本(6).blnWhereFlag = True
-                gPara基本(6).lngFrom = CLng(txt部門From.Text)
-                gPara基本(6).lngTo = CLng(txt部門From.Text)
-                gPara基本明細(6).blnWhereFlag = True
-                gPara基本明細(6).lngFrom = CLng(txt部門From.Text)
-                gPara基本明細(6).lngTo = CLng(txt部門From.Text)
+                gPara基本(C_部門).blnWhereFlag = True
+                gPara基本(C_部門).lngFrom = CLng(txt部門From.Text)
+                gPara基本(C_部門).lngTo = CLng(txt部門From.Text)
+                gPara基本明細(C_部門).blnWhereFlag = True
+                gPara基本明細(C_部門).lngFrom = CLng(txt部門From.Text)
+                gPara基本明細(C_部門).lngTo = CLng(txt部門From.Text)
             End If
 
         End If
 
 
-        If gudt項目Data(7).mintFlag = 1 Then
-            If gudt項目Data(7).mintToTxtFlag = 1 Then
+        If gudt項目Data(C_仕入).mintFlag = 1 Then
+            If gudt項目Data(C_仕入).mintToTxtFlag = 1 Then
                 ' The full range is 0 to 999999, six digits. Unlike the classification fields,
                 ' this one also reaches the total set.
                 If CLng(txt仕入From.Text) = 0 And CLng(txt仕入To.Text) = 999999 Then
-                    gPara基本(7).blnWhereFlag = False
-                    gPara基本合計(7).blnWhereFlag = False
-                    gPara基本明細(7).blnWhereFlag = False
+                    gPara基本(C_仕入).blnWhereFlag = False
+                    gPara基本合計(C_仕入).blnWhereFlag = False
+                    gPara基本明細(C_仕入).blnWhereFlag = False
                 Else
-                    gPara基本(7).blnWhereFlag = True
-                    gPara基本合計(7).blnWhereFlag = True
-                    gPara基本明細(7).blnWhereFlag = True
+                    gPara基本(C_仕入).blnWhereFlag = True
+                    gPara基本合計(C_仕入).blnWhereFlag = True
+                    gPara基本明細(C_仕入).blnWhereFlag = True
                 End If
-                gPara基本(7).lngFrom = CLng(txt仕入From.Text)
-                gPara基本(7).lngTo = CLng(txt仕入To.Text)
-                gPara基本合計(7).lngFrom = CLng(txt仕入From.Text)
-                gPara基本合計(7).lngTo = CLng(txt仕入To.Text)
-                gPara基本明細(7).lngFrom = CLng(txt仕入From.Text)
-                gPara基本明細(7).lngTo = CLng(txt仕入To.Text)
+                gPara基本(C_仕入).lngFrom = CLng(txt仕入From.Text)
+                gPara基本(C_仕入).lngTo = CLng(txt仕入To.Text)
+                gPara基本合計(C_仕入).lngFrom = CLng(txt仕入From.Text)
+                gPara基本合計(C_仕入).lngTo = CLng(txt仕入To.Text)
+                gPara基本明細(C_仕入).lngFrom = CLng(txt仕入From.Text)
+                gPara基本明細(C_仕入).lngTo = CLng(txt仕入To.Text)
             Else
-                gPara基本(7).blnWhereFlag = True
-                gPara基本(7).lngFrom = CLng(txt仕入From.Text)
-                gPara基本(7).lngTo = CLng(txt仕入From.Text)
-                gPara基本合計(7).blnWhereFlag = True
-                gPara基本合計(7).lngFrom = CLng(txt仕入From.Text)
-                gPara基本合計(7).lngTo = CLng(txt仕入From.Text)
-                gPara基本明細(7).blnWhereFlag = True
-                gPara基本明細(7).lngFrom = CLng(txt仕入From.Text)
-                gPara基本明細(7).lngTo = CLng(txt仕入From.Text)
+                gPara基本(C_仕入).blnWhereFlag = True
+                gPara基本(C_仕入).lngFrom = CLng(txt仕入From.Text)
+                gPara基本(C_仕入).lngTo = CLng(txt仕入From.Text)
+                gPara基本合計(C_仕入).blnWhereFlag = True
+                gPara基本合計(C_仕入).lngFrom = CLng(txt仕入From.Text)
+                gPara基本合計(C_仕入).lngTo = CLng(txt仕入From.Text)
+                gPara基本明細(C_仕入).blnWhereFlag = True
+                gPara基本明細(C_仕入).lngFrom = CLng(txt仕入From.Text)
+                gPara基本明細(C_仕入).lngTo = CLng(txt仕入From.Text)
             End If
 
         End If
 
 
-        If gudt項目Data(8).mintFlag = 1 Then
-            If gudt項目Data(8).mintToTxtFlag = 1 Then
+        If gudt項目Data(C_メーカー).mintFlag = 1 Then
+            If gudt項目Data(C_メーカー).mintToTxtFlag = 1 Then
                 ' The full range is 0 to 999999999, nine digits. Base and detail sets only.
                 If CLng(txtメーカーFrom.Text) = 0 And CLng(txtメーカーTo.Text) = 999999999 Then
-                    gPara基本(8).blnWhereFlag = False
-                    gPara基本明細(8).blnWhereFlag = False
+                    gPara基本(C_メーカー).blnWhereFlag = False
+                    gPara基本明細(C_メーカー).blnWhereFlag = False
                 Else
-                    gPara基本(8).blnWhereFlag = True
-                    gPara基本明細(8).blnWhereFlag = True
+                    gPara基本(C_メーカー).blnWhereFlag = True
+                    gPara基本明細(C_メーカー).blnWhereFlag = True
                 End If
-                gPara基本(8).lngFrom = CLng(txtメーカーFrom.Text)
-                gPara基本(8).lngTo = CLng(txtメーカーTo.Text)
-                gPara基本明細(8).lngFrom = CLng(txtメーカーFrom.Text)
-                gPara基本明細(8).lngTo = CLng(txtメーカーTo.Text)
+                gPara基本(C_メーカー).lngFrom = CLng(txtメーカーFrom.Text)
+                gPara基本(C_メーカー).lngTo = CLng(txtメーカーTo.Text)
+                gPara基本明細(C_メーカー).lngFrom = CLng(txtメーカーFrom.Text)
+                gPara基本明細(C_メーカー).lngTo = CLng(txtメーカーTo.Text)
             Else
-                gPara基本(8).blnWhereFlag = True
-                gPara基本(8).lngFrom = CLng(txtメーカーFrom.Text)
-                gPara基本(8).lngTo = CLng(txtメーカーFrom.Text)
-                gPara基本明細(8).blnWhereFlag = True
-                gPara基本明細(8).lngFrom = CLng(txtメーカーFrom.Text)
-                gPara基本明細(8).lngTo = CLng(txtメーカーFrom.Text)
+                gPara基本(C_メーカー).blnWhereFlag = True
+                gPara基本(C_メーカー).lngFrom = CLng(txtメーカーFrom.Text)
+                gPara基本(C_メーカー).lngTo = CLng(txtメーカーFrom.Text)
+                gPara基本明細(C_メーカー).blnWhereFlag = True
+                gPara基本明細(C_メーカー).lngFrom = CLng(txtメーカーFrom.Text)
+                gPara基本明細(C_メーカー).lngTo = CLng(txtメーカーFrom.Text)
             End If
 
         End If
 
 
-        If gudt項目Data(9).mintFlag = 1 Then
-            If gudt項目Data(9).mintToTxtFlag = 1 Then
+        If gudt項目Data(C_クラス).mintFlag = 1 Then
+            If gudt項目Data(C_クラス).mintToTxtFlag = 1 Then
                 ' The full range is 0 to 9999, four digits. Base and detail sets only.
                 If CLng(txtクラスFrom.Text) = 0 And CLng(txtクラスTo.Text) = 9999 Then
-                    gPara基本(9).blnWhereFlag = False
-                    gPara基本明細(9).blnWhereFlag = False
+                    gPara基本(C_クラス).blnWhereFlag = False
+                    gPara基本明細(C_クラス).blnWhereFlag = False
                 Else
-                    gPara基本(9).blnWhereFlag = True
-                    gPara基本明細(9).blnWhereFlag = True
+                    gPara基本(C_クラス).blnWhereFlag = True
+                    gPara基本明細(C_クラス).blnWhereFlag = True
                 End If
-                gPara基本(9).lngFrom = CLng(txtクラスFrom.Text)
-                gPara基本(9).lngTo = CLng(txtクラスTo.Text)
-                gPara基本明細(9).lngFrom = CLng(txtクラスFrom.Text)
-                gPara基本明細(9).lngTo = CLng(txtクラスTo.Text)
+                gPara基本(C_クラス).lngFrom = CLng(txtクラスFrom.Text)
+                gPara基本(C_クラス).lngTo = CLng(txtクラスTo.Text)
+                gPara基本明細(C_クラス).lngFrom = CLng(txtクラスFrom.Text)
+                gPara基本明細(C_クラス).lngTo = CLng(txtクラスTo.Text)
             Else
-                gPara基本(9).blnWhereFlag = True
-                gPara基本(9).lngFrom = CLng(txtクラスFrom.Text)
-                gPara基本(9).lngTo = CLng(txtクラスFrom.Text)
-                gPara基本明細(9).blnWhereFlag = True
-                gPara基本明細(9).lngFrom = CLng(txtクラスFrom.Text)
-                gPara基本明細(9).lngTo = CLng(txtクラスFrom.Text)
+                gPara基本(C_クラス).blnWhereFlag = True
+                gPara基本(C_クラス).lngFrom = CLng(txtクラスFrom.Text)
+                gPara基本(C_クラス).lngTo = CLng(txtクラスFrom.Text)
+                gPara基本明細(C_クラス).blnWhereFlag = True
+                gPara基本明細(C_クラス).lngFrom = CLng(txtクラスFrom.Text)
+                gPara基本明細(C_クラス).lngTo = CLng(txtクラスFrom.Text)
             End If
 
         End If
@@ -380,34 +380,34 @@ Partial Public Class mFrmSK0421
 
         End If
 
-        If gudt項目Data(13).mintFlag = 1 Then
-            If gudt項目Data(13).mintToTxtFlag = 1 Then
+        If gudt項目Data(C_客層).mintFlag = 1 Then
+            If gudt項目Data(C_客層).mintToTxtFlag = 1 Then
                 ' The full range is 0 to 999, three digits. All three sets are written.
                 If CLng(txt客層From.Text) = 0 And CLng(txt客層To.Text) = 999 Then
-                    gPara基本(13).blnWhereFlag = False
-                    gPara基本合計(13).blnWhereFlag = False
-                    gPara基本明細(13).blnWhereFlag = False
+                    gPara基本(C_客層).blnWhereFlag = False
+                    gPara基本合計(C_客層).blnWhereFlag = False
+                    gPara基本明細(C_客層).blnWhereFlag = False
                 Else
-                    gPara基本(13).blnWhereFlag = True
-                    gPara基本合計(13).blnWhereFlag = True
-                    gPara基本明細(13).blnWhereFlag = True
+                    gPara基本(C_客層).blnWhereFlag = True
+                    gPara基本合計(C_客層).blnWhereFlag = True
+                    gPara基本明細(C_客層).blnWhereFlag = True
                 End If
-                gPara基本(13).lngFrom = CLng(txt客層From.Text)
-                gPara基本(13).lngTo = CLng(txt客層To.Text)
-                gPara基本合計(13).lngFrom = CLng(txt客層From.Text)
-                gPara基本合計(13).lngTo = CLng(txt客層To.Text)
-                gPara基本明細(13).lngFrom = CLng(txt客層From.Text)
-                gPara基本明細(13).lngTo = CLng(txt客層To.Text)
+                gPara基本(C_客層).lngFrom = CLng(txt客層From.Text)
+                gPara基本(C_客層).lngTo = CLng(txt客層To.Text)
+                gPara基本合計(C_客層).lngFrom = CLng(txt客層From.Text)
+                gPara基本合計(C_客層).lngTo = CLng(txt客層To.Text)
+                gPara基本明細(C_客層).lngFrom = CLng(txt客層From.Text)
+                gPara基本明細(C_客層).lngTo = CLng(txt客層To.Text)
             Else
-                gPara基本(13).blnWhereFlag = True
-                gPara基本(13).lngFrom = CLng(txt客層From.Text)
-                gPara基本(13).lngTo = CLng(txt客層From.Text)
-                gPara基本合計(13).blnWhereFlag = True
-                gPara基本合計(13).lngFrom = CLng(txt客層From.Text)
-                gPara基本合計(13).lngTo = CLng(txt客層From.Text)
-                gPara基本明細(13).blnWhereFlag = True
-                gPara基本明細(13).lngFrom = CLng(txt客層From.Text)
-                gPara基本明細(13).lngTo = CLng(txt客層From.Text)
+                gPara基本(C_客層).blnWhereFlag = True
+                gPara基本(C_客層).lngFrom = CLng(txt客層From.Text)
+                gPara基本(C_客層).lngTo = CLng(txt客層From.Text)
+                gPara基本合計(C_客層).blnWhereFlag = True
+                gPara基本合計(C_客層).lngFrom = CLng(txt客層From.Text)
+                gPara基本合計(C_客層).lngTo = CLng(txt客層From.Text)
+                gPara基本明細(C_客層).blnWhereFlag = True
+                gPara基本明細(C_客層).lngFrom = CLng(txt客層From.Text)
+                gPara基本明細(C_客層).lngTo = CLng(txt客層From.Text)
             End If
 
         End If
@@ -464,52 +464,52 @@ Partial Public Class mFrmSK0421
 
         End If
 
-        If gudt項目Data(16).mintFlag = 1 Then
-            If gudt項目Data(16).mintToTxtFlag = 1 Then
+        If gudt項目Data(C_棚番号).mintFlag = 1 Then
+            If gudt項目Data(C_棚番号).mintToTxtFlag = 1 Then
                 ' The full range is 0 to 99999999, eight digits. Base and detail sets only.
                 If CLng(txt棚番号From.Text) = 0 And CLng(txt棚番号To.Text) = 99999999 Then
-                    gPara基本(16).blnWhereFlag = False
-                    gPara基本明細(16).blnWhereFlag = False
+                    gPara基本(C_棚番号).blnWhereFlag = False
+                    gPara基本明細(C_棚番号).blnWhereFlag = False
                 Else
-                    gPara基本(16).blnWhereFlag = True
-                    gPara基本明細(16).blnWhereFlag = True
+                    gPara基本(C_棚番号).blnWhereFlag = True
+                    gPara基本明細(C_棚番号).blnWhereFlag = True
                 End If
-                gPara基本(16).lngFrom = CLng(txt棚番号From.Text)
-                gPara基本(16).lngTo = CLng(txt棚番号To.Text)
-                gPara基本明細(16).lngFrom = CLng(txt棚番号From.Text)
-                gPara基本明細(16).lngTo = CLng(txt棚番号To.Text)
+                gPara基本(C_棚番号).lngFrom = CLng(txt棚番号From.Text)
+                gPara基本(C_棚番号).lngTo = CLng(txt棚番号To.Text)
+                gPara基本明細(C_棚番号).lngFrom = CLng(txt棚番号From.Text)
+                gPara基本明細(C_棚番号).lngTo = CLng(txt棚番号To.Text)
             Else
-                gPara基本(16).blnWhereFlag = True
-                gPara基本(16).lngFrom = CLng(txt棚番号From.Text)
-                gPara基本(16).lngTo = CLng(txt棚番号From.Text)
-                gPara基本明細(16).blnWhereFlag = True
-                gPara基本明細(16).lngFrom = CLng(txt棚番号From.Text)
-                gPara基本明細(16).lngTo = CLng(txt棚番号From.Text)
+                gPara基本(C_棚番号).blnWhereFlag = True
+                gPara基本(C_棚番号).lngFrom = CLng(txt棚番号From.Text)
+                gPara基本(C_棚番号).lngTo = CLng(txt棚番号From.Text)
+                gPara基本明細(C_棚番号).blnWhereFlag = True
+                gPara基本明細(C_棚番号).lngFrom = CLng(txt棚番号From.Text)
+                gPara基本明細(C_棚番号).lngTo = CLng(txt棚番号From.Text)
             End If
 
         End If
 
-        If gudt項目Data(17).mintFlag = 1 Then
-            If gudt項目Data(17).mintToTxtFlag = 1 Then
+        If gudt項目Data(C_端末番号).mintFlag = 1 Then
+            If gudt項目Data(C_端末番号).mintToTxtFlag = 1 Then
                 ' The full range is 0 to 9999, four digits. Base and detail sets only.
                 If CLng(txt端末番号From.Text) = 0 And CLng(txt端末番号To.Text) = 9999 Then
-                    gPara基本(17).blnWhereFlag = False
-                    gPara基本明細(17).blnWhereFlag = False
+                    gPara基本(C_端末番号).blnWhereFlag = False
+                    gPara基本明細(C_端末番号).blnWhereFlag = False
                 Else
-                    gPara基本(17).blnWhereFlag = True
-                    gPara基本明細(17).blnWhereFlag = True
+                    gPara基本(C_端末番号).blnWhereFlag = True
+                    gPara基本明細(C_端末番号).blnWhereFlag = True
                 End If
-                gPara基本(17).lngFrom = CLng(txt端末番号From.Text)
-                gPara基本(17).lngTo = CLng(txt端末番号To.Text)
-                gPara基本明細(17).lngFrom = CLng(txt端末番号From.Text)
-                gPara基本明細(17).lngTo = CLng(txt端末番号To.Text)
+                gPara基本(C_端末番号).lngFrom = CLng(txt端末番号From.Text)
+                gPara基本(C_端末番号).lngTo = CLng(txt端末番号To.Text)
+                gPara基本明細(C_端末番号).lngFrom = CLng(txt端末番号From.Text)
+                gPara基本明細(C_端末番号).lngTo = CLng(txt端末番号To.Text)
             Else
-                gPara基本(17).blnWhereFlag = True
-                gPara基本(17).lngFrom = CLng(txt端末番号From.Text)
-                gPara基本(17).lngTo = CLng(txt端末番号From.Text)
-                gPara基本明細(17).blnWhereFlag = True
-                gPara基本明細(17).lngFrom = CLng(txt端末番号From.Text)
-                gPara基本明細(17).lngTo = CLng(txt端末番号From.Text)
+                gPara基本(C_端末番号).blnWhereFlag = True
+                gPara基本(C_端末番号).lngFrom = CLng(txt端末番号From.Text)
+                gPara基本(C_端末番号).lngTo = CLng(txt端末番号From.Text)
+                gPara基本明細(C_端末番号).blnWhereFlag = True
+                gPara基本明細(C_端末番号).lngFrom = CLng(txt端末番号From.Text)
+                gPara基本明細(C_端末番号).lngTo = CLng(txt端末番号From.Text)
             End If
 
         End If
@@ -553,20 +553,20 @@ Partial Public Class mFrmSK0421
 
         End If
 
-        If gudt項目Data(20).mintFlag = 1 Then
-            If gudt項目Data(20).mintToTxtFlag = 1 Then
+        If gudt項目Data(C_伝票番号).mintFlag = 1 Then
+            If gudt項目Data(C_伝票番号).mintToTxtFlag = 1 Then
                 ' The full range is 0 to 99999999, eight digits. Base set only.
                 If CLng(txt伝票番号From.Text) = 0 And CLng(txt伝票番号To.Text) = 99999999 Then
-                    gPara基本(20).blnWhereFlag = False
+                    gPara基本(C_伝票番号).blnWhereFlag = False
                 Else
-                    gPara基本(20).blnWhereFlag = True
+                    gPara基本(C_伝票番号).blnWhereFlag = True
                 End If
-                gPara基本(20).lngFrom = CLng(txt伝票番号From.Text)
-                gPara基本(20).lngTo = CLng(txt伝票番号To.Text)
+                gPara基本(C_伝票番号).lngFrom = CLng(txt伝票番号From.Text)
+                gPara基本(C_伝票番号).lngTo = CLng(txt伝票番号To.Text)
             Else
-                gPara基本(20).blnWhereFlag = True
-                gPara基本(20).lngFrom = CLng(txt伝票番号From.Text)
-                gPara基本(20).lngTo = CLng(txt伝票番号From.Text)
+                gPara基本(C_伝票番号).blnWhereFlag = True
+                gPara基本(C_伝票番号).lngFrom = CLng(txt伝票番号From.Text)
+                gPara基本(C_伝票番号).lngTo = CLng(txt伝票番号From.Text)
             End If
 
         End If

@@ -136,12 +136,12 @@ Partial Public Class mFrmSK0421
 	Private Sub cbo特売From_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo特売From.DropDown
 		' The combo is widened only while its list is open.
 		cbo特売From.SetBounds(C_ComboBoxX_From, gudt項目Data(C_特売).mintPosY + 6, C_ComboBoxWidth, 20)
-		cbo特売From.MaxDropDownItems = C_商品
+		cbo特売From.MaxDropDownItems = 10
 	End Sub
 	
 	Private Sub cbo特売To_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo特売To.DropDown
 		cbo特売To.SetBounds(C_ComboBoxX_To, gudt項目Data(C_特売).mintPosY + 6, C_ComboBoxWidth, 20)
-		cbo特売To.MaxDropDownItems = C_商品
+		cbo特売To.MaxDropDownItems = 10
 	End Sub
 	
 	Private Sub cbo特売From_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo特売From.DropDownClosed
@@ -192,30 +192,30 @@ Partial Public Class mFrmSK0421
 		txt日付From.Text = Format(gintSTART_Date, "0000/00/00")
 		' The hours and minutes of the hhmmss start time become HH:MM, e.g. 93015 gives "09:30".
 		txt時間From.Text = Format(CInt(Mid(Format(gintSTART_Time, "000000"), 1, 4)), "00:00")
-		txt店舗From.Text = CStr(gudt項目Data(3).mlngInitFrom)
+		txt店舗From.Text = CStr(gudt項目Data(C_店舗).mlngInitFrom)
 		' 99999 means no processing store is set, so the store's own default is used.
-		If gintIni処理店舗 = 99999 Then
-			txt移動先店舗From.Text = CStr(gudt項目Data(3).mlngInitFrom)
+		If gintIni処理店舗 = CONCH_CD_99999 Then
+			txt移動先店舗From.Text = CStr(gudt項目Data(C_店舗).mlngInitFrom)
 		Else
 			txt移動先店舗From.Text = CStr(gintIni処理店舗)
 		End If
-		txt大分類From.Text = CStr(gudt項目Data(4).mlngInitFrom)
-		txt分類From.Text = CStr(gudt項目Data(5).mlngInitFrom)
-		txt部門From.Text = CStr(gudt項目Data(6).mlngInitFrom)
-		txt仕入From.Text = CStr(gudt項目Data(7).mlngInitFrom)
-		txtメーカーFrom.Text = CStr(gudt項目Data(8).mlngInitFrom)
-		txtクラスFrom.Text = CStr(gudt項目Data(9).mlngInitFrom)
+		txt大分類From.Text = CStr(gudt項目Data(C_大分).mlngInitFrom)
+		txt分類From.Text = CStr(gudt項目Data(C_分類).mlngInitFrom)
+		txt部門From.Text = CStr(gudt項目Data(C_部門).mlngInitFrom)
+		txt仕入From.Text = CStr(gudt項目Data(C_仕入).mlngInitFrom)
+		txtメーカーFrom.Text = CStr(gudt項目Data(C_メーカー).mlngInitFrom)
+		txtクラスFrom.Text = CStr(gudt項目Data(C_クラス).mlngInitFrom)
 		txt商品From.Text = CStr(gudt項目Data(C_商品).mlngInitFrom)
 		txt担当From.Text = CStr(gudt項目Data(C_担当).mlngInitFrom)
 		txt顧客From.Text = CStr(gudt項目Data(C_顧客).mlngInitFrom)
-		txt客層From.Text = CStr(gudt項目Data(13).mlngInitFrom)
+		txt客層From.Text = CStr(gudt項目Data(C_客層).mlngInitFrom)
 		txt酒級From.Text = CStr(gudt項目Data(C_酒級).mlngInitFrom)
 		txtレジ番号From.Text = CStr(gudt項目Data(C_レジ番号).mlngInitFrom)
-		txt棚番号From.Text = CStr(gudt項目Data(16).mlngInitFrom)
-		txt端末番号From.Text = CStr(gudt項目Data(17).mlngInitFrom)
+		txt棚番号From.Text = CStr(gudt項目Data(C_棚番号).mlngInitFrom)
+		txt端末番号From.Text = CStr(gudt項目Data(C_端末番号).mlngInitFrom)
 		txt区分From.Text = CStr(gudt項目Data(C_区分).mlngInitFrom)
 		txt振替区分From.Text = CStr(gudt項目Data(C_振替区分).mlngInitFrom)
-		txt伝票番号From.Text = CStr(gudt項目Data(20).mlngInitFrom)
+		txt伝票番号From.Text = CStr(gudt項目Data(C_伝票番号).mlngInitFrom)
 		txt特売From.Text = CStr(gudt項目Data(C_特売).mlngInitFrom)
 		txt委託From.Text = CStr(gudt項目Data(C_委託).mlngInitFrom)
 		' The first six digits of the yyyymmdd start date become "yyyy/mm".
@@ -229,29 +229,29 @@ Partial Public Class mFrmSK0421
 		
 		txt日付To.Text = Format(gintSTART_Date, "0000/00/00")
 		txt時間To.Text = Format(CInt(Mid(Format(gintSTART_Time, "000000"), 1, 4)), "00:00")
-		txt店舗To.Text = CStr(gudt項目Data(3).mlngInitTo)
-		If gintIni処理店舗 = 99999 Then
-			txt移動先店舗To.Text = CStr(gudt項目Data(3).mlngInitTo)
+		txt店舗To.Text = CStr(gudt項目Data(C_店舗).mlngInitTo)
+		If gintIni処理店舗 = CONCH_CD_99999 Then
+			txt移動先店舗To.Text = CStr(gudt項目Data(C_店舗).mlngInitTo)
 		Else
 			txt移動先店舗To.Text = CStr(gintIni処理店舗)
 		End If
-		txt大分類To.Text = CStr(gudt項目Data(4).mlngInitTo)
-		txt分類To.Text = CStr(gudt項目Data(5).mlngInitTo)
-		txt部門To.Text = CStr(gudt項目Data(6).mlngInitTo)
-		txt仕入To.Text = CStr(gudt項目Data(7).mlngInitTo)
-		txtメーカーTo.Text = CStr(gudt項目Data(8).mlngInitTo)
-		txtクラスTo.Text = CStr(gudt項目Data(9).mlngInitTo)
+		txt大分類To.Text = CStr(gudt項目Data(C_大分).mlngInitTo)
+		txt分類To.Text = CStr(gudt項目Data(C_分類).mlngInitTo)
+		txt部門To.Text = CStr(gudt項目Data(C_部門).mlngInitTo)
+		txt仕入To.Text = CStr(gudt項目Data(C_仕入).mlngInitTo)
+		txtメーカーTo.Text = CStr(gudt項目Data(C_メーカー).mlngInitTo)
+		txtクラスTo.Text = CStr(gudt項目Data(C_クラス).mlngInitTo)
 		txt商品To.Text = CStr(gudt項目Data(C_商品).mlngInitTo)
 		txt担当To.Text = CStr(gudt項目Data(C_担当).mlngInitTo)
 		txt顧客To.Text = CStr(gudt項目Data(C_顧客).mlngInitTo)
-		txt客層To.Text = CStr(gudt項目Data(13).mlngInitTo)
+		txt客層To.Text = CStr(gudt項目Data(C_客層).mlngInitTo)
 		txt酒級To.Text = CStr(gudt項目Data(C_酒級).mlngInitTo)
 		txtレジ番号To.Text = CStr(gudt項目Data(C_レジ番号).mlngInitTo)
-		txt棚番号To.Text = CStr(gudt項目Data(16).mlngInitTo)
-		txt端末番号To.Text = CStr(gudt項目Data(17).mlngInitTo)
+		txt棚番号To.Text = CStr(gudt項目Data(C_棚番号).mlngInitTo)
+		txt端末番号To.Text = CStr(gudt項目Data(C_端末番号).mlngInitTo)
 		txt区分To.Text = CStr(gudt項目Data(C_区分).mlngInitTo)
 		txt振替区分To.Text = CStr(gudt項目Data(C_振替区分).mlngInitTo)
-		txt伝票番号To.Text = CStr(gudt項目Data(20).mlngInitTo)
+		txt伝票番号To.Text = CStr(gudt項目Data(C_伝票番号).mlngInitTo)
 		txt特売To.Text = CStr(gudt項目Data(C_特売).mlngInitTo)
 		txt委託To.Text = CStr(gudt項目Data(C_委託).mlngInitTo)
 		txt年月To.Text = Format(CInt(Mid(gintSTART_Date, 1, 6)), "0000/00")
@@ -329,14 +329,14 @@ Partial Public Class mFrmSK0421
 		
 		
 		'コントロールの編集(処理単位Fkeyコントロール)
-		Fkey(1) = True '1:確定キーＩＮ
-		Fkey(3) = True
-		Fkey(5) = True '戻る
-		Fkey(6) = True '項目ヘルプ
-		Fkey(7) = True '前項目
-		Fkey(8) = True '次項目
-		Fkey(13) = True '集計合計処理
-		Fkey(17) = True '画面印刷
+		Fkey(F終了) = True
+		Fkey(F中止) = True
+		Fkey(F印刷) = True
+		Fkey(F即印刷) = True
+		Fkey(FＰＤＦ) = True
+		Fkey(FＣＳＶ) = True
+		Fkey(F担当) = True
+		Fkey(F設定) = True
 		' This applies the Fkey flags set above.
 		subFkey_Function()
 		

@@ -193,7 +193,7 @@ Partial Public Class mFrmSK0421
             ElseIf .Text = Nothing Then
                 ' Terminal number settings come from index 17 of gudt項目Data. The KeyDown copy uses
                 ' the same index.
-                .Text = gudt項目Data(17).mlngInitFrom
+                .Text = gudt項目Data(C_端末番号).mlngInitFrom
 
                 .Focus()
                 mblnERR_On = True
@@ -226,7 +226,7 @@ Partial Public Class mFrmSK0421
                 'ERROR発生時と前項目からｶｰｿﾙが移った場合で前項目ERROR無しの場合
             Else
                 If .Text = Nothing Then
-                    .Text = gudt項目Data(17).mlngInitTo
+                    .Text = gudt項目Data(C_端末番号).mlngInitTo
 
                     .Focus()
                     mblnERR_On = True
@@ -265,7 +265,7 @@ Partial Public Class mFrmSK0421
 #Region "端末ナンバーFrom"
 
     Private Sub txt端末番号From_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt端末番号From.KeyDown
-        If gudt項目Data(17).mintCopyFlag = 1 Then
+        If gudt項目Data(C_端末番号).mintCopyFlag = 1 Then
             If e.KeyCode = Keys.Enter Then
                 If txt端末番号From.Text = Nothing Then Exit Sub
                 ' A From value of "0" is not copied, so To keeps its own value.
@@ -317,7 +317,7 @@ Partial Public Class mFrmSK0421
                 If mblnChk_Cancel = True Or .NnsErrValue = True Then
                     'ERROR発生時と前項目からｶｰｿﾙが移った場合で前項目ERROR無しの場合
                 ElseIf .Text = Nothing Then
-                    .Text = gudt項目Data(6).mlngInitFrom
+                    .Text = gudt項目Data(C_部門).mlngInitFrom
                     .Focus()
                     mblnERR_On = True
                 Else
@@ -364,7 +364,7 @@ Partial Public Class mFrmSK0421
                 If mblnChk_Cancel = True Or .NnsErrValue = True Then
                     'ERROR発生時と前項目からｶｰｿﾙが移った場合で前項目ERROR無しの場合
                 ElseIf .Text = Nothing Then
-                    .Text = gudt項目Data(6).mlngInitTo
+                    .Text = gudt項目Data(C_部門).mlngInitTo
                     .Focus()
                     mblnERR_On = True
                 Else
@@ -411,7 +411,7 @@ Partial Public Class mFrmSK0421
 #Region "部門ナンバーFrom"
 
     Private Sub txt部門From_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt部門From.KeyDown
-        If gudt項目Data(6).mintCopyFlag = 1 Then
+        If gudt項目Data(C_部門).mintCopyFlag = 1 Then
             ' Department and customer copy on Enter or Home; the other items copy on Enter only.
             If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Home Then
                 If txt部門From.Text = Nothing Then Exit Sub
@@ -432,7 +432,7 @@ Partial Public Class mFrmSK0421
     End Sub
     Private Sub lbl部門_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl部門.MouseClick
         'TO項目を表示させない場合は、以下の処理は実行しない
-        If gudt項目Data(6).mintToTxtFlag = 1 Then Exit Sub
+        If gudt項目Data(C_部門).mintToTxtFlag = 1 Then Exit Sub
         subタグ処理()
     End Sub
 #End Region
@@ -445,23 +445,22 @@ Partial Public Class mFrmSK0421
     Private Sub cbo部門From_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo部門From.DropDown
         ' Widens the combo to 200 at its fixed x position. The y position follows the department
         ' row's mintPosY plus 6.
-        cbo部門From.SetBounds(C_ComboBoxX_From, gudt項目Data(6).mintPosY + 6, C_ComboBoxWidth, 20)
-        ' The list shows up to 10 rows; the value is taken from C_商品.
-        cbo部門From.MaxDropDownItems = C_商品
+        cbo部門From.SetBounds(C_ComboBoxX_From, gudt項目Data(C_部門).mintPosY + 6, C_ComboBoxWidth, 20)
+        cbo部門From.MaxDropDownItems = 10
     End Sub
 #End Region
 
 #Region "コンボBOXセットTo"
     Private Sub cbo部門To_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo部門To.DropDown
-        cbo部門To.SetBounds(C_ComboBoxX_To, gudt項目Data(6).mintPosY + 6, C_ComboBoxWidth, 20)
-        cbo部門To.MaxDropDownItems = C_商品
+        cbo部門To.SetBounds(C_ComboBoxX_To, gudt項目Data(C_部門).mintPosY + 6, C_ComboBoxWidth, 20)
+        cbo部門To.MaxDropDownItems = 10
     End Sub
 #End Region
 
 #Region "コンボクローズ時From"
     Private Sub cbo部門From_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo部門From.DropDownClosed
         ' Shrinks back to a 20 by 20 button at the right end of the expanded box.
-        cbo部門From.SetBounds(C_ComboBoxX_From_Min, gudt項目Data(6).mintPosY + 6, 20, 20)
+        cbo部門From.SetBounds(C_ComboBoxX_From_Min, gudt項目Data(C_部門).mintPosY + 6, 20, 20)
         cbo部門From.Refresh()
         txt部門To.Focus()
     End Sub
@@ -469,7 +468,7 @@ Partial Public Class mFrmSK0421
 
 #Region "コンボクローズ時To"
     Private Sub cbo部門To_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo部門To.DropDownClosed
-        cbo部門To.SetBounds(C_ComboBoxX_To_Min, gudt項目Data(6).mintPosY + 6, 20, 20)
+        cbo部門To.SetBounds(C_ComboBoxX_To_Min, gudt項目Data(C_部門).mintPosY + 6, 20, 20)
         cbo部門To.Refresh()
         txt部門To.Focus()
     End Sub
@@ -791,7 +790,7 @@ Partial Public Class mFrmSK0421
                     'ERROR発生時と前項目からｶｰｿﾙが移った場合で前項目ERROR無しの場合
                 ElseIf .Text = Nothing Then
                     ' Major category settings come from index 4 of gudt項目Data.
-                    .Text = gudt項目Data(4).mlngInitFrom
+                    .Text = gudt項目Data(C_大分).mlngInitFrom
                     .Focus()
                     mblnERR_On = True
                 Else
