@@ -414,15 +414,15 @@ Module ModSK0421_Main
             End With
             '2020/04/02 ︽ ここまで
 
-            Dim New0421 As mFrmSK0421
-            New0421 = New mFrmSK0421
+            Dim frmSK0421 As mFrmSK0421
+            frmSK0421 = New mFrmSK0421
             ' ShowDialog blocks until the main form closes. Every later step runs only after the
             ' user leaves the program.
-            New0421.ShowDialog()
+            frmSK0421.ShowDialog()
             ' Under Mono a form left to the finalizer crashes the exit when a message box it owned is still
             ' listed (after MsgBox, e.g. message 15): it is released here.
-            New0421.Dispose()
-            New0421 = Nothing
+            frmSK0421.Dispose()
+            frmSK0421 = Nothing
 
             'Appの無い情報を更新
             gobjCommDB.Xml初期設定.Xml担当者 = Format(glngIni担当者, "00000")

@@ -670,7 +670,7 @@ Partial Public Class mFrmSK0421
     End Sub
 #End Region
 
-#Region "   個別売上データマージ<制御関連> "
+#Region "   マスタ名称取得 "
 
 
 #Region "店舗マスタコード->名称取得 <subGetTenpoNM>"

@@ -416,59 +416,51 @@ Partial Public Class mFrmSK0421
 
     Private Sub subラジオボタン定義変換処理(ByVal strData() As String, ByVal intI As Integer)
 
-        Dim intJ As Integer
-
-        intJ = intI
-
         ' CInt on a blank or non-numeric field throws, so every flag and coordinate field must be
         ' numeric.
-        gudtラジオボタン項目Data(intJ).mintFlag = CInt(strData(1))
-        gudtラジオボタン項目Data(intJ).mstrGbxNm = strData(2)
-        gudtラジオボタン項目Data(intJ).mintRbnFlag1 = CInt(strData(3))
-        gudtラジオボタン項目Data(intJ).mstrSumNm1 = strData(4)
-        gudtラジオボタン項目Data(intJ).mstrRbnNm1 = strData(5)
-        gudtラジオボタン項目Data(intJ).mintRbnFlag2 = CInt(strData(6))
-        gudtラジオボタン項目Data(intJ).mstrSumNm2 = strData(7)
-        gudtラジオボタン項目Data(intJ).mstrRbnNm2 = strData(8)
-        gudtラジオボタン項目Data(intJ).mintRbnFlag3 = CInt(strData(9))
-        gudtラジオボタン項目Data(intJ).mstrSumNm3 = strData(10)
-        gudtラジオボタン項目Data(intJ).mstrRbnNm3 = strData(11)
-        gudtラジオボタン項目Data(intJ).mintRbnFlag4 = CInt(strData(12))
-        gudtラジオボタン項目Data(intJ).mstrSumNm4 = strData(13)
-        gudtラジオボタン項目Data(intJ).mstrRbnNm4 = strData(14)
-        gudtラジオボタン項目Data(intJ).mintLocationX = CInt(strData(15))
-        gudtラジオボタン項目Data(intJ).mintLocationY = CInt(strData(16))
-        gudtラジオボタン項目Data(intJ).mintSizeWidth = CInt(strData(17))
-        gudtラジオボタン項目Data(intJ).mintSizeHeight = CInt(strData(18))
+        gudtラジオボタン項目Data(intI).mintFlag = CInt(strData(1))
+        gudtラジオボタン項目Data(intI).mstrGbxNm = strData(2)
+        gudtラジオボタン項目Data(intI).mintRbnFlag1 = CInt(strData(3))
+        gudtラジオボタン項目Data(intI).mstrSumNm1 = strData(4)
+        gudtラジオボタン項目Data(intI).mstrRbnNm1 = strData(5)
+        gudtラジオボタン項目Data(intI).mintRbnFlag2 = CInt(strData(6))
+        gudtラジオボタン項目Data(intI).mstrSumNm2 = strData(7)
+        gudtラジオボタン項目Data(intI).mstrRbnNm2 = strData(8)
+        gudtラジオボタン項目Data(intI).mintRbnFlag3 = CInt(strData(9))
+        gudtラジオボタン項目Data(intI).mstrSumNm3 = strData(10)
+        gudtラジオボタン項目Data(intI).mstrRbnNm3 = strData(11)
+        gudtラジオボタン項目Data(intI).mintRbnFlag4 = CInt(strData(12))
+        gudtラジオボタン項目Data(intI).mstrSumNm4 = strData(13)
+        gudtラジオボタン項目Data(intI).mstrRbnNm4 = strData(14)
+        gudtラジオボタン項目Data(intI).mintLocationX = CInt(strData(15))
+        gudtラジオボタン項目Data(intI).mintLocationY = CInt(strData(16))
+        gudtラジオボタン項目Data(intI).mintSizeWidth = CInt(strData(17))
+        gudtラジオボタン項目Data(intI).mintSizeHeight = CInt(strData(18))
 
     End Sub
 
     Private Sub sub各項目定義変換処理(ByVal strData() As String, ByVal intI As Integer)
 
-        Dim intJ As Integer
-
-        intJ = intI
-
         ' Every field up to position 18 must be present, and the numeric ones must convert with
         ' CInt or CLng.
-        gudt項目Data(intJ).mstrName = strData(1)
-        gudt項目Data(intJ).mintFlag = CInt(strData(2))
-        gudt項目Data(intJ).mintKey = CInt(strData(3))
-        gudt項目Data(intJ).mintPosX = CInt(strData(4))
-        gudt項目Data(intJ).mintPosY = CInt(strData(5))
-        gudt項目Data(intJ).mintIndex = CInt(strData(6))
-        gudt項目Data(intJ).mintTabStop = CInt(strData(7))
-        gudt項目Data(intJ).mintHome = CInt(strData(8))
-        gudt項目Data(intJ).mintOrder = CInt(strData(9))
-        gudt項目Data(intJ).mintNoteFlag = CInt(strData(10))
-        gudt項目Data(intJ).mstrNoteContents = strData(11)
-        gudt項目Data(intJ).mintToTxtFlag = CInt(strData(12))
-        gudt項目Data(intJ).mlngInitFrom = CLng(strData(13))
-        gudt項目Data(intJ).mlngInitTo = CLng(strData(14))
-        gudt項目Data(intJ).mintNnsMaxByte = CInt(strData(15))
-        gudt項目Data(intJ).mintCopyFlag = CInt(strData(16))
-        gudt項目Data(intJ).mstrMemo1 = strData(17)
-        gudt項目Data(intJ).mstrMemo2 = strData(18)
+        gudt項目Data(intI).mstrName = strData(1)
+        gudt項目Data(intI).mintFlag = CInt(strData(2))
+        gudt項目Data(intI).mintKey = CInt(strData(3))
+        gudt項目Data(intI).mintPosX = CInt(strData(4))
+        gudt項目Data(intI).mintPosY = CInt(strData(5))
+        gudt項目Data(intI).mintIndex = CInt(strData(6))
+        gudt項目Data(intI).mintTabStop = CInt(strData(7))
+        gudt項目Data(intI).mintHome = CInt(strData(8))
+        gudt項目Data(intI).mintOrder = CInt(strData(9))
+        gudt項目Data(intI).mintNoteFlag = CInt(strData(10))
+        gudt項目Data(intI).mstrNoteContents = strData(11)
+        gudt項目Data(intI).mintToTxtFlag = CInt(strData(12))
+        gudt項目Data(intI).mlngInitFrom = CLng(strData(13))
+        gudt項目Data(intI).mlngInitTo = CLng(strData(14))
+        gudt項目Data(intI).mintNnsMaxByte = CInt(strData(15))
+        gudt項目Data(intI).mintCopyFlag = CInt(strData(16))
+        gudt項目Data(intI).mstrMemo1 = strData(17)
+        gudt項目Data(intI).mstrMemo2 = strData(18)
 
     End Sub
 

@@ -17,7 +17,7 @@ Partial Public Class mFrmSK0421
     Private WithEvents txt委託To As NnsTextBox.NnsTextBox
     Private WithEvents txt年月To As NnsTextBox.NnsTextBox
 
-#Region "分類From"
+#Region "分類"
     Private Sub txt分類To_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt分類To.LostFocus
         Dim mintCD As Integer
         Dim objCommDB As clsCommDB.mclsCommDB
@@ -168,7 +168,7 @@ Partial Public Class mFrmSK0421
 
 #End Region
 
-#Region "区分From"
+#Region "区分"
     Private Sub txt区分From_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt区分From.LostFocus
         mblnERR_On = False
         mconCONTROL = Me.ActiveControl
@@ -240,7 +240,7 @@ Partial Public Class mFrmSK0421
     End Sub
 #End Region
 
-#Region "商品NMＧテッと"
+#Region "商品名Get"
     ''' <summary>
     ''' This builds a one-entry request (company, store, product) and returns the name, or "" when
     ''' fnc商品_get reports failure. ReDim throws away any earlier contents of mudtSYOHN.
@@ -266,7 +266,7 @@ Partial Public Class mFrmSK0421
 
 #End Region
 
-#Region "商品From"
+#Region "商品"
     Private Sub txt商品From_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt商品From.LostFocus
         Dim mintFromTo_Mise As Integer
         Dim mlngFromTo_Ten As Long
@@ -409,7 +409,7 @@ Partial Public Class mFrmSK0421
 
 #End Region
 
-#Region "委託From"
+#Region "委託"
     Private Sub txt委託From_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt委託From.LostFocus
         mblnERR_On = False
         mconCONTROL = Me.ActiveControl
@@ -478,7 +478,7 @@ Partial Public Class mFrmSK0421
     End Sub
 #End Region
 
-#Region "客層From"
+#Region "客層"
     Private Sub txt客層From_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt客層From.LostFocus
 
 
@@ -548,7 +548,7 @@ Partial Public Class mFrmSK0421
     End Sub
 #End Region
 
-#Region "年月From"
+#Region "年月"
     Private Sub txt年月From_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt年月From.LostFocus
         Dim mintGet_Ym As Integer
 

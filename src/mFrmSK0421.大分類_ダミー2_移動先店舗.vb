@@ -54,9 +54,9 @@ Partial Public Class mFrmSK0421
     'Wait20141127 仕入モニター(改)↓
     'Wait20141127 仕入モニター(改)↑
 
-#Region "時系列"
+#Region "大分類"
 
-    '項目5----------------------------------------
+    '大分類----------------------------------------
     Private Sub txt大分類To_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt大分類To.LostFocus
 
         Dim objCommDB As clsCommDB.mclsCommDB
@@ -257,7 +257,7 @@ Partial Public Class mFrmSK0421
 
     End Sub
 
-    '項目11----------------------------------------
+    'ダミー2----------------------------------------
     Private Sub txtダミー2From_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtダミー2From.LostFocus
         'フラグ
         mblnERR_On = False
@@ -375,7 +375,7 @@ Partial Public Class mFrmSK0421
 
     End Sub
 
-    '項目16----------------------------------------
+    '移動先店舗----------------------------------------
     Private Sub txt移動先店舗From_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt移動先店舗From.LostFocus
         Dim intFrom As Integer
 

@@ -3,7 +3,7 @@ Option Explicit On
 Imports System.Data.OracleClient
 Partial Public Class mFrmSK0421
 	Inherits System.Windows.Forms.Form
-#Region "フェーズ０(frmSK0421_1)"
+#Region "特売"
 	Private Sub txt特売From_LostFocus(ByVal sender As Object, ByVal eventArgs As System.EventArgs) Handles txt特売From.LostFocus
 		
 		mblnERR_On = False
@@ -182,7 +182,7 @@ Partial Public Class mFrmSK0421
 	End Sub
 	
 #End Region
-#Region "バキュームMODE処理(frmSK0421_1)"
+#Region "画面初期化"
 	'+------------------------------+
 	' 画面初期化処理
 	'+------------------------------+

@@ -114,7 +114,7 @@ Partial Public Class mFrmSK0421
     End Sub
 #End Region
 
-#Region "発注日付From1"
+#Region "発注日付From"
     Private Sub txt発注日付From_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt発注日付From.KeyDown
 
         If gudt項目Data(C_発注日付).mintCopyFlag = 1 Then
@@ -133,7 +133,7 @@ Partial Public Class mFrmSK0421
 
 #End Region
 
-#Region "電卓表示"
+#Region "カレンダー表示"
     Private Sub txt発注日付From_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt発注日付From.DoubleClick
         If IsDate(txt発注日付From.Text) = True Then
             ' The text is converted to a Date on assignment. The IsDate test above ensures that
@@ -423,7 +423,7 @@ Partial Public Class mFrmSK0421
 
 #End Region
 
-#Region "電卓表示"
+#Region "マスタ検索表示"
     Private Sub txt部門From_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt部門From.DoubleClick
         subタグ処理()
     End Sub
