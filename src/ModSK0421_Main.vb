@@ -70,7 +70,7 @@ Module ModSK0421_Main
     ''' </summary>
     Public Structure 項目
         Dim mstrName As String                              ' 項目名
-        Dim mintFlag As Integer                             ' 項目得フラグ
+        Dim mintFlag As Integer                             ' 項目使用フラグ
         Dim mintKey As Integer                              ' キー項目
         Dim mintPosX As Integer                             ' 項目位置(X座標）
         Dim mintPosY As Integer                             ' 項目位置(Y座標）
@@ -80,12 +80,12 @@ Module ModSK0421_Main
         Dim mintOrder As Integer                            ' 取得別表示順序
         Dim mintNoteFlag As Integer                         ' データ入力時備考表示
         Dim mstrNoteContents As String                      ' データ入力時備考内客
-        Dim mintToTxtFlag As Integer                        ' 転送ema/txtフラグ
-        Dim mlngInitFrom As Long                            ' 初期値ＲＥＳ番号From
-        Dim mlngInitTo As Long                              ' 初期値ＲＥＳ番号To
+        Dim mintToTxtFlag As Integer                        ' To入力フラグ
+        Dim mlngInitFrom As Long                            ' 初期値From
+        Dim mlngInitTo As Long                              ' 初期値To
         Dim mintNnsMaxByte As Integer                       ' ＤＢ項目の長さ
         Dim mintCopyFlag As Integer                         ' ｺﾋﾟｰ項目フラグ
-        Dim mstrMemo1 As String                             ' 未使用の項目
+        Dim mstrMemo1 As String                             ' メモ欄の表示内容
         Dim mstrMemo2 As String                             ' 未使用の項目
     End Structure
 
@@ -173,14 +173,14 @@ Module ModSK0421_Main
     Public gcntFP As New cntFkeyPanel.cntFkeyPanel
 
     Public gdtbTenpo As System.Data.DataTable = New DataTable            '店舗データテーブル
-    Public gdtbDbnri As System.Data.DataTable = New DataTable            '店舗データテーブル
-    Public gdtbBunri As System.Data.DataTable = New DataTable            '店舗データテーブル
-    Public gdtbBumon As System.Data.DataTable = New DataTable            '店舗データテーブル
-    Public gdtbSiire As System.Data.DataTable = New DataTable            '店舗データテーブルl
-    Public gdtbMaker As System.Data.DataTable = New DataTable            '店舗データテーブル
-    Public gdtbClass As System.Data.DataTable = New DataTable            '店舗データテーブル
+    Public gdtbDbnri As System.Data.DataTable = New DataTable            '大分類データテーブル
+    Public gdtbBunri As System.Data.DataTable = New DataTable            '分類データテーブル
+    Public gdtbBumon As System.Data.DataTable = New DataTable            '部門データテーブル
+    Public gdtbSiire As System.Data.DataTable = New DataTable            '仕入先データテーブル
+    Public gdtbMaker As System.Data.DataTable = New DataTable            'メーカーデータテーブル
+    Public gdtbClass As System.Data.DataTable = New DataTable            'クラスデータテーブル
     Public gdtbTanto As System.Data.DataTable = New DataTable            '担当者データテーブル
-    Public gdtbRegmf As System.Data.DataTable = New DataTable            '優良客マスタデータテーブル
+    Public gdtbRegmf As System.Data.DataTable = New DataTable            'レジ番号マスタデータテーブル
     Public gdtbSname As System.Data.DataTable = New DataTable            '会社其の他マスタデータテーブル
     Public gdtbToknm As System.Data.DataTable = New DataTable            '特価名称データテーブル
     Public gdtbBainm As System.Data.DataTable = New DataTable            '販売条件名称データテーブル

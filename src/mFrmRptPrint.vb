@@ -63,7 +63,7 @@ Public Class mFrmRptPrint
                 Else
 
                     ' The name must equal an installed printer's name exactly. If nothing matches,
-                    ' the branch at 137 falls back to the dialog print.
+                    ' the print goes through the dialog below.
                     For Each strEachPrtName In Printing.PrinterSettings.InstalledPrinters
 
                         If strEachPrtName = gstrIniプリンター Then
@@ -215,7 +215,7 @@ Public Class mFrmRptPrint
         Dim prnDialog As New PrintDialog
 
         ' The dialog edits Viewer1.Document.Printer directly, so the printer and page range chosen
-        ' there carry into the Print call at 276 without a second dialog.
+        ' there carry into the Print call below without a second dialog.
         prnDialog.Document = Viewer1.Document.Printer     'ドキュメント設定
         prnDialog.AllowPrintToFile = False                '印刷をファイルへ出力不可
         ' A range of 1 to the page count is preset only when there is more than one page.

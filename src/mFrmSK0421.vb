@@ -129,8 +129,9 @@ Partial Public Class mFrmSK0421
     '----------------------------------------------------------------------
     Private Const C_Left_A As Integer = 152 'ラベル
     ''' <summary>
-    ''' The From and To input columns sit 340 apart (695 - 355). C_Left_E puts the ○ mark 20
-    ''' left of From (355 - 335), and C_Left_F places the ～ between the two columns at 570.
+    ''' Offsets from a row's mintPosX: the From box and its name and note labels at C_Left_A,
+    ''' "から" at C_Left_B, the To box and its name label at C_Left_C, and the From and To combos
+    ''' at C_Left_E and C_Left_F. C_Left_D is not used.
     ''' </summary>
     Private Const C_Left_B As Integer = 355 'From
     Private Const C_Left_C As Integer = 387 'ラベル

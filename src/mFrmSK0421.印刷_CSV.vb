@@ -355,7 +355,7 @@ Partial Public Class mFrmSK0421
         If intStatus = 0 Then
 
             ' A failed header or row write leaves the sub without the done message and without
-            ' saving the path at 360.
+            ' saving the path.
             If fncCSV_Write_Head() = False Then Exit Sub
 
             If fncCSV_Write_Item() = False Then Exit Sub
@@ -426,7 +426,7 @@ Partial Public Class mFrmSK0421
 
         Dim strWork As String
 
-        ' The empty column after 移動日付 receives the error mark written at 499.
+        ' The empty column after 移動日付 receives the error mark written by fncCSV_Write_Item.
         strWork = "店舗コード,店舗名称,区分,移動日付,,伝票番号,行,元店舗,元部門,先店舗,先部門,"
         strWork = strWork & "商品コード,商品名称／ｱｲﾃﾑ名称,品番,ｶﾗｰ,ｻｲｽﾞ,季節,数量,"
 
