@@ -16,7 +16,7 @@ Public Class mFrmRptPrint
     '----------------------------------------------------------------------
     Private Const mstrPGMID As String = "mFrmRptPrint"
    
-    Private Sub mFrmRptPrint_get_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub mFrmRptPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim bolPrtExist As Boolean
         Dim strEachPrtName As String
@@ -136,7 +136,7 @@ Public Class mFrmRptPrint
     '　　　：e           : イベント
     '　戻値：
     '----------------------------------------------------------------------
-    Private Sub rptmFrmRptPrint_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub mFrmRptPrint_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         'ヘッダーのセット
         With Me
@@ -162,7 +162,7 @@ Public Class mFrmRptPrint
             .ToolTip = "印刷"
             .ImageIndex = 1
             .ButtonStyle = DataDynamics.ActiveReports.Toolbar.ButtonStyle.PushButton
-            ' The Id values 333 and 444 are what virPrtViewer_ToolClick matches to print or close.
+            ' The Id values 333 and 444 are what Viewer1_ToolClick matches to print or close.
             .Id = 333
         End With
         Viewer1.Toolbar.Tools.Insert(20, btnTools4)
@@ -192,7 +192,7 @@ Public Class mFrmRptPrint
         End If
     End Sub
 
-    Private Sub virPrtViewer_ToolClick(ByVal sender As Object, ByVal e As DataDynamics.ActiveReports.Toolbar.ToolClickEventArgs) Handles Viewer1.ToolClick
+    Private Sub Viewer1_ToolClick(ByVal sender As Object, ByVal e As DataDynamics.ActiveReports.Toolbar.ToolClickEventArgs) Handles Viewer1.ToolClick
 
 
         If e.Tool.Id = 333 Then

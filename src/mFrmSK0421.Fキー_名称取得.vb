@@ -367,7 +367,7 @@ Partial Public Class mFrmSK0421
                         End With
                         CntFP.cntsubFP_Disp(5)
                         ' Any non-zero result skips the report and sets no print type.
-                        intRtn = subPDFFile_Out()
+                        intRtn = fncPDFFile_Out()
                         If intRtn = 0 Then
                             gintPrintType = 3
                             objReport.ShowDialog()

@@ -505,7 +505,7 @@ Partial Public Class mFrmSK0421
 #End Region
     Private Sub subSearch_Syori()
 
-        If fcGet_Exec() = True Then
+        If fncGet_Exec() = True Then
             ' The form switches to state 1 only when the fetch succeeds.
             subChangeState(1)
         Else

@@ -18,7 +18,7 @@ Partial Public Class mFrmSK0421
     ''' <summary>
     ''' 印刷処理
     ''' </summary>
-    Private Function subPDFFile_Out() As Integer
+    Private Function fncPDFFile_Out() As Integer
 
         '***** Initialize *****
         gobjCommDB.mstrCSV_Write_Title = Replace(Replace(gHeaderTitle, "　", ""), " ", "") + "ＰＤＦ書出し"
@@ -69,14 +69,14 @@ Partial Public Class mFrmSK0421
 
         ' The write status is returned unchanged for the caller to act on; here only the status
         ' line is set.
-        subPDFFile_Out = intStatus
+        fncPDFFile_Out = intStatus
 
     End Function
 
     ''' <summary>
     ''' モニター明細処理
     ''' </summary>
-    Private Function fcGet_Exec() As Boolean
+    Private Function fncGet_Exec() As Boolean
         '##############################################################################
         '#                                                                            #
         '# 機能　　：明細及び合計ﾃﾞｰﾀ抽出・表示処理                                       　                          #
@@ -189,7 +189,7 @@ Partial Public Class mFrmSK0421
         End If
 
         ' The only path that returns True.
-        fcGet_Exec = True
+        fncGet_Exec = True
     End Function
 
     '----- ADD 2018/02/08 -----------------------↓

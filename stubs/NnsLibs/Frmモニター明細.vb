@@ -1,6 +1,6 @@
 ' Stand-in for the maker's search dialog Frmモニター明細 (モニター明細検索): it reads the rows of the
 ' processed table for the given conditions into a DataTable, showing no window.
-' Only the transfer table (38 = IDO_T) is handled. Written from mFrmSK0421.印刷_CSV.vb (fcGet_Exec) and .検索条件設定.vb.
+' Only the transfer table (38 = IDO_T) is handled. Written from mFrmSK0421.印刷_CSV.vb (fncGet_Exec) and .検索条件設定.vb.
 
 Namespace Frmモニター明細
 
