@@ -72,11 +72,10 @@ Partial Public Class FrmSK0421_設定
     '*******************************************************************************
     Private Sub FrmSK0421_設定_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         '***[[ｶｽﾀﾑｺﾝﾄﾛｰﾙﾊﾟﾈﾙ]] ｷｰ操作
-        If (112 <= e.KeyCode) And (e.KeyCode <= 123) Then
-            ' Keys.F1 to Keys.F12 are 112 to 123. Subtracting 111 gives the panel slot, so F1
-            ' becomes 1 and F12 becomes 123 - 111 = 12, matching the slot constants. F13 and
+        If (Keys.F1 <= e.KeyCode) And (e.KeyCode <= Keys.F12) Then
+            ' F1 becomes panel slot 1 and F12 slot 12, matching the slot constants. F13 and
             ' higher are not passed on.
-            CntFP.cntFkey_Down_Chk(e.KeyCode - 111)
+            CntFP.cntFkey_Down_Chk(e.KeyCode - Keys.F1 + 1)
         End If
     End Sub
 

@@ -290,7 +290,7 @@ Partial Public Class mFrmSK0421
                     If mdecRec_Cnt > 0 Then
                         ' The report form reads gintPrintType, so it must be assigned before
                         ' ShowDialog.
-                        gintPrintType = 1
+                        gintPrintType = emRptPrtType.即印刷
                         objReport.ShowDialog()
                         ' objReport is created once per key press, so after it is released no
                         ' second dialog can open in the same call.
@@ -320,7 +320,7 @@ Partial Public Class mFrmSK0421
                     subSearch_Syori()
                     '確認対象件数が０件の場合、メッセージ出力（データがありません・・）
                     If mdecRec_Cnt > 0 Then
-                        gintPrintType = 2
+                        gintPrintType = emRptPrtType.即印字
                         objReport.ShowDialog()
                         objReport.Dispose()
                         objReport = Nothing
@@ -369,7 +369,7 @@ Partial Public Class mFrmSK0421
                         ' Any non-zero result skips the report and sets no print type.
                         intRtn = fncPDFFile_Out()
                         If intRtn = 0 Then
-                            gintPrintType = 3
+                            gintPrintType = emRptPrtType.PDF
                             objReport.ShowDialog()
                             objReport.Dispose()
                             objReport = Nothing
